@@ -6,6 +6,11 @@ Imports System.Windows.Forms
 
 Module mdProdutos
 
+    'Passos e atalhos do ecrã
+    Public Const PRO_ACCAO_PRODUTO As Integer = 1
+    Public Const PRO_ATALHO_LIMPAR As String = "L"
+    Public Const PRO_ATALHO_SAIR As String = "S"
+
     'Tratamento da leitura
     'funcao que valida aquilo que foi lido ou escrito, assim como executar funcoes
     Public Sub PRO_ValidaLeitura(ByVal oProdutos As frmProdutos)
@@ -200,6 +205,8 @@ Fim:
         ts.GridColumnStyles.Add(tcs4)
         ts.GridColumnStyles.Add(tcs5)
 
+        oProdutos.GrelhaProdutos.TableStyles.Clear()
+        oProdutos.GrelhaProdutos.TableStyles.Add(ts)
 
     End Sub
 

@@ -1,0 +1,53 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmMenu
+    Inherits System.Windows.Forms.Form
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    Private components As System.ComponentModel.IContainer
+
+    Friend WithEvents lblTitulo As System.Windows.Forms.Label
+    Friend WithEvents btnProdutos As System.Windows.Forms.Button
+    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+        Me.lblTitulo = New System.Windows.Forms.Label
+        Me.btnProdutos = New System.Windows.Forms.Button
+        Me.SuspendLayout()
+        '
+        'lblTitulo
+        '
+        Me.lblTitulo.Font = New System.Drawing.Font("Arial", 10.0!, System.Drawing.FontStyle.Bold)
+        Me.lblTitulo.ForeColor = System.Drawing.Color.Navy
+        Me.lblTitulo.Location = New System.Drawing.Point(3, 5)
+        Me.lblTitulo.Name = "lblTitulo"
+        Me.lblTitulo.Size = New System.Drawing.Size(233, 21)
+        Me.lblTitulo.Text = "Menu"
+        Me.lblTitulo.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'btnProdutos
+        '
+        Me.btnProdutos.Location = New System.Drawing.Point(20, 35)
+        Me.btnProdutos.Name = "btnProdutos"
+        Me.btnProdutos.Size = New System.Drawing.Size(200, 30)
+        Me.btnProdutos.TabIndex = 0
+        Me.btnProdutos.Text = "Pesquisa de Produtos"
+        '
+        'frmMenu
+        '
+        Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(189, Byte), Integer), CType(CType(208, Byte), Integer), CType(CType(248, Byte), Integer))
+        Me.ClientSize = New System.Drawing.Size(240, 294)
+        Me.Controls.Add(Me.btnProdutos)
+        Me.Controls.Add(Me.lblTitulo)
+        Me.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular)
+        Me.Name = "frmMenu"
+        Me.Text = "Logística PDA"
+        Me.ResumeLayout(False)
+
+    End Sub
+
+End Class

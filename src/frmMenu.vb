@@ -1,0 +1,15 @@
+''' <summary>
+''' The menu that the start opens: each button opens its screen and waits for it to close.
+''' </summary>
+Public Class frmMenu
+
+    Private Sub AbreEcra(ByVal oEcra As Form)
+        oEcra.ShowDialog()
+        oEcra.Dispose()
+    End Sub
+
+    Private Sub btnProdutos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProdutos.Click
+        AbreEcra(New frmProdutos)
+    End Sub
+
+End Class

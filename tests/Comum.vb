@@ -1,0 +1,89 @@
+Imports System.Diagnostics
+Imports System.IO
+Imports System.Net
+
+' Mono's Windows Forms fails when forms are made on several threads at once.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Starts the stand-in service (stubs/) on the address of the program's own settings, reads those
+''' settings as the start does, and stops the service at the end.
+''' </summary>
+Public Class Servico
+    Implements IDisposable
+
+    Private ReadOnly oProcesso As Process
+
+    Public Sub New()
+        Dim strUrl As String = System.Configuration.ConfigurationManager.AppSettings("UrlServico")
+        Dim strRaiz As String = AppDomain.CurrentDomain.BaseDirectory
+        Do Until Directory.Exists(Path.Combine(strRaiz, "stubs"))
+            strRaiz = Path.GetDirectoryName(strRaiz.TrimEnd(Path.DirectorySeparatorChar))
+        Loop
+        Dim strTemp As String = Path.Combine(Path.GetTempPath(), "substituto-testes")
+        Directory.CreateDirectory(strTemp)
+        Dim oInicio As New ProcessStartInfo("mono", Path.Combine(strRaiz, "stubs", "site", "bin", "Anfitriao.exe") & " " & New Uri(strUrl).Port) With {.UseShellExecute = False}
+        oInicio.EnvironmentVariables("TMPDIR") = strTemp
+        oProcesso = Process.Start(oInicio)
+        For i As Integer = 1 To 100
+            Try
+                Using oCliente As New WebClient
+                    oCliente.DownloadString(strUrl & "?wsdl")
+                End Using
+                Exit For
+            Catch ex As WebException
+                Threading.Thread.Sleep(300)
+            End Try
+        Next
+        LeConfiguracao()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        oProcesso.Kill()
+    End Sub
+End Class
+
+<CollectionDefinition("Servico")>
+Public Class ColeccaoServico
+    Implements ICollectionFixture(Of Servico)
+End Class
+
+''' <summary>
+''' Runs an action that opens modal windows (message boxes, frmSel, a screen) and hands each window,
+''' as it opens, to a handler that reads it and closes it; the text of each message box is kept.
+''' </summary>
+Public Class Janelas
+    Public ReadOnly Mensagens As New List(Of String)
+    Private ReadOnly oTratador As Func(Of Form, Boolean)
+    Private ReadOnly oVistas As New HashSet(Of Form)
+
+    ''' <summary>oTratador gets each new window; it returns False to leave it for the default, which
+    ''' answers a message box with OK (Yes where it asks) and closes any other window.</summary>
+    Public Sub New(ByVal oAccao As Action, Optional ByVal oTratador As Func(Of Form, Boolean) = Nothing)
+        Me.oTratador = oTratador
+        For Each oJanela As Form In Application.OpenForms
+            oVistas.Add(oJanela)
+        Next
+        Using oRelogio As New Timer With {.Interval = 50}
+            AddHandler oRelogio.Tick, AddressOf Verifica
+            oRelogio.Start()
+            oAccao()
+        End Using
+    End Sub
+
+    Private Sub Verifica(ByVal sender As Object, ByVal e As EventArgs)
+        For Each oJanela As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If oJanela.Visible AndAlso oVistas.Add(oJanela) Then
+                If oJanela.GetType().Name = "MessageBoxForm" Then
+                    Mensagens.Add(CStr(oJanela.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(oJanela)))
+                End If
+                If oTratador IsNot Nothing AndAlso oTratador(oJanela) Then
+                ElseIf oJanela.GetType().Name = "MessageBoxForm" Then
+                    oJanela.DialogResult = DialogResult.Yes
+                Else
+                    oJanela.Close()
+                End If
+            End If
+        Next
+    End Sub
+End Class
