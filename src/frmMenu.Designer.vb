@@ -14,9 +14,11 @@ Partial Class frmMenu
 
     Friend WithEvents lblTitulo As System.Windows.Forms.Label
     Friend WithEvents btnProdutos As System.Windows.Forms.Button
+    Friend WithEvents btnTransferencia As System.Windows.Forms.Button
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.lblTitulo = New System.Windows.Forms.Label
         Me.btnProdutos = New System.Windows.Forms.Button
+        Me.btnTransferencia = New System.Windows.Forms.Button
         Me.SuspendLayout()
         '
         'lblTitulo
@@ -37,11 +39,20 @@ Partial Class frmMenu
         Me.btnProdutos.TabIndex = 0
         Me.btnProdutos.Text = "Pesquisa de Produtos"
         '
+        'btnTransferencia
+        '
+        Me.btnTransferencia.Location = New System.Drawing.Point(20, 70)
+        Me.btnTransferencia.Name = "btnTransferencia"
+        Me.btnTransferencia.Size = New System.Drawing.Size(200, 30)
+        Me.btnTransferencia.TabIndex = 1
+        Me.btnTransferencia.Text = "Transferência de Stock"
+        '
         'frmMenu
         '
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(189, Byte), Integer), CType(CType(208, Byte), Integer), CType(CType(248, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(240, 294)
         Me.Controls.Add(Me.btnProdutos)
+        Me.Controls.Add(Me.btnTransferencia)
         Me.Controls.Add(Me.lblTitulo)
         Me.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular)
         Me.Name = "frmMenu"

@@ -12,4 +12,8 @@ Public Class frmMenu
         AbreEcra(New frmProdutos)
     End Sub
 
+    Private Sub btnTransferencia_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTransferencia.Click
+        AbreEcra(New frmTransferencia)
+    End Sub
+
 End Class

@@ -7,6 +7,26 @@ Imports BradaRo.Dortano.Logistica.PDA.UI.wsLogisticaDortano
 ''' </summary>
 Module mdTransferencia
 
+    'Passos do ecrã (intAccao); o serviço recebe-os como iAtalho em TRA_ObtemDadosSeleccao
+    Public Const TRA_ACCAO_TRANSFERENCIA As Integer = 1
+    Public Const TRA_ACCAO_ARMORIGEM As Integer = 2
+    Public Const TRA_ACCAO_LOCALORIGEM As Integer = 3
+    Public Const TRA_ACCAO_ARMDESTINO As Integer = 4
+    Public Const TRA_ACCAO_LOCALDESTINO As Integer = 5
+    Public Const TRA_ACCAO_PRODUTO As Integer = 6
+    Public Const TRA_ACCAO_LOTE As Integer = 7
+    Public Const TRA_ACCAO_VOLUMES As Integer = 8
+    Public Const TRA_ACCAO_CAIXAM As Integer = 9
+    Public Const TRA_ACCAO_QTD As Integer = 10
+
+    'Atalhos de uma letra
+    Public Const TRA_ATALHO_VOLTAR As String = "V"
+    Public Const TRA_ATALHO_LIMPAR As String = "L"
+    Public Const TRA_ATALHO_COMETIQUETA As String = "C"
+    Public Const TRA_ATALHO_SEMETIQUETA As String = "E"
+    Public Const TRA_ATALHO_MESMOPRODUTO As String = "M"
+    Public Const TRA_ATALHO_SAIR As String = "S"
+
     ''' <summary>
     ''' These hold the quantity and volumes read from the last label. They persist across scans, and
     ''' only TRA_RegistarTransferencia clears them. If a label read is not followed by a
@@ -675,6 +695,13 @@ Module mdTransferencia
 
 
     ''' <summary>
+    ''' Prints the label of the line just registered on the label printer of the settings.
+    ''' </summary>
+    Public Function TRA_ImprimeEtiqueta(ByVal oTransferencia As frmTransferencia, ByVal dtmDataProducao As Date, ByVal dtmDataValidade As Date, ByVal dblQtd As Double, ByVal strImpValidade As String, ByVal strImpProducao As String) As BradaRo.Dortano.Logistica.PDA.UI.wsLogisticaDortano.sttResultadoOperacao
+        Return wsServicoLogisticaDortano.ImprimeEtiqueta(gstrUtilizador, gstrPalavraChave, gstrImpressoraEtiquetas, gintNumEmpresa, oTransferencia.txtProduto.Text, oTransferencia.strTipoProduto, oTransferencia.iPesoLiquidoEscorrido, oTransferencia.dblPercentagemAgua, oTransferencia.strUnidStk, oTransferencia.strDescProduto1, oTransferencia.strDescProduto2, oTransferencia.strDescProduto3, oTransferencia.strDescProduto4, oTransferencia.strDescProduto5, dblQtd, oTransferencia.txtLote.Text, dtmDataProducao, dtmDataValidade, Val(oTransferencia.txtVolumes.Text), oTransferencia.txtCaixaM.Text, oTransferencia.strDescCaixaM, False, "", oTransferencia.strCodBarras, oTransferencia.txtTransferencia.Text, Nothing, strImpValidade, strImpProducao, "", "", "")
+    End Function
+
+    ''' <summary>
     ''' Reloads both grids for the current transfer number and returns to the product or quantity
     ''' step.
     ''' </summary>
@@ -753,7 +780,7 @@ Module mdTransferencia
             oTransferencia.lblModo.ForeColor = Color.DarkGreen
             oTransferencia.txtLeitura.Text = ""
         ElseIf strFuncao = TRA_ATALHO_SEMETIQUETA Then
-            oTransferencia.strModo = REC_ATALHO_SEMETIQUETA
+            oTransferencia.strModo = TRA_ATALHO_SEMETIQUETA
             oTransferencia.lblModo.Text = "Sem etiqueta"
             oTransferencia.lblModo.ForeColor = Color.OrangeRed
             oTransferencia.txtLeitura.Text = ""
@@ -1017,9 +1044,9 @@ Module mdTransferencia
                     If strRetorna <> "" Then
                         'user seleccionou produto
                         oTransferencia.txtLeitura.Text = Trim(strRetorna)
-                        ' The chosen value is fed back through the form's Enter handling, so it
-                        ' goes through the same validation as a scanned value.
-                        oTransferencia.frmTransferencia_KeyDown(Nothing, New KeyEventArgs(Keys.Enter))
+                        ' The chosen value is fed to TRA_ValidaLeitura, the form's Enter handling
+                        ' (its KeyPress), so it goes through the same validation as a scanned value.
+                        TRA_ValidaLeitura(oTransferencia)
                         oTransferencia.Show()
                         oTransferencia.Focus()
                         oTransferencia.txtLeitura.Focus()
@@ -1282,12 +1309,12 @@ Module mdTransferencia
             Dim strProduto As String
             Dim iLinha As Integer
 
-            ' Cells are read by position (0, 5 and 10), so the values depend on the column order
+            ' Cells are read by position (0, 2 and 6), so the values depend on the column order
             ' set in TRA_GrelhaProdutosAplicaEstilo. Appending "" lets an empty cell read as 0 or
             ' an empty string.
             iLinha = CInt(Val(oTransferencia.GrelhaProdutos(iPos, 0) & ""))
-            strProduto = Trim(oTransferencia.GrelhaProdutos(iPos, 5) & "")
-            dblQtd = Val(oTransferencia.GrelhaProdutos(iPos, 10) & "")
+            strProduto = Trim(oTransferencia.GrelhaProdutos(iPos, 2) & "")
+            dblQtd = Val(oTransferencia.GrelhaProdutos(iPos, 6) & "")
 
             If MsgBox("Deseja anular a linha de transferência do produto " & strProduto & " com quantidade " & dblQtd & "?", MsgBoxStyle.YesNo, gstrTitulo) = MsgBoxResult.Yes Then
                 'anular linha

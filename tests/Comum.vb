@@ -14,15 +14,19 @@ Public Class Servico
 
     Private ReadOnly oProcesso As Process
 
+    ''' <summary>The folder stubs/, where the stand-in writes what it prints.</summary>
+    Public Shared Pasta As String
+
     Public Sub New()
         Dim strUrl As String = System.Configuration.ConfigurationManager.AppSettings("UrlServico")
         Dim strRaiz As String = AppDomain.CurrentDomain.BaseDirectory
         Do Until Directory.Exists(Path.Combine(strRaiz, "stubs"))
             strRaiz = Path.GetDirectoryName(strRaiz.TrimEnd(Path.DirectorySeparatorChar))
         Loop
+        Pasta = Path.Combine(strRaiz, "stubs")
         Dim strTemp As String = Path.Combine(Path.GetTempPath(), "substituto-testes")
         Directory.CreateDirectory(strTemp)
-        Dim oInicio As New ProcessStartInfo("mono", Path.Combine(strRaiz, "stubs", "site", "bin", "Anfitriao.exe") & " " & New Uri(strUrl).Port) With {.UseShellExecute = False}
+        Dim oInicio As New ProcessStartInfo("mono", Path.Combine(Pasta, "site", "bin", "Anfitriao.exe") & " " & New Uri(strUrl).Port) With {.UseShellExecute = False}
         oInicio.EnvironmentVariables("TMPDIR") = strTemp
         oProcesso = Process.Start(oInicio)
         For i As Integer = 1 To 100
@@ -43,6 +47,50 @@ Public Class Servico
     End Sub
 End Class
 
+''' <summary>Keys and readings as the handheld's keyboard gives them to a screen.</summary>
+Public Module Teclado
+
+    ''' <summary>A key pressed on a screen: KeyDown, and KeyPress for Enter (KeyPreview is on).</summary>
+    Public Sub Prime(ByVal oEcra As Form, ByVal eTecla As Keys)
+        Dim eTipo As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        GetType(Control).GetMethod("OnKeyDown", eTipo).Invoke(oEcra, {New KeyEventArgs(eTecla)})
+        If eTecla = Keys.Enter Then GetType(Control).GetMethod("OnKeyPress", eTipo).Invoke(oEcra, {New KeyPressEventArgs(ChrW(13))})
+    End Sub
+
+    ''' <summary>A reading typed or scanned into the screen's reading field, then a key (Enter if none).</summary>
+    Public Sub Le(ByVal oEcra As Form, ByVal strLeitura As String, Optional ByVal eTecla As Keys = Keys.Enter)
+        oEcra.Controls.Find("txtLeitura", True)(0).Text = strLeitura
+        Prime(oEcra, eTecla)
+    End Sub
+
+    ''' <summary>Several readings, each followed by Enter.</summary>
+    Public Sub LeVarias(ByVal oEcra As Form, ByVal ParamArray aLeituras() As String)
+        For Each strLeitura As String In aLeituras
+            Le(oEcra, strLeitura)
+        Next
+    End Sub
+
+    ''' <summary>A click on a row of a grid, as the mouse selects it.</summary>
+    Public Sub ClicaLinha(ByVal oGrelha As DataGrid, ByVal iLinha As Integer)
+        oGrelha.Select(iLinha)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(oGrelha, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>A handler for Janelas that picks, in the selection list, the row whose code is
+    ''' strCodigo; a list without it is closed with no pick.</summary>
+    Public Function Escolhe(ByVal strCodigo As String, Optional ByVal lstListas As List(Of DataTable) = Nothing) As Func(Of Form, Boolean)
+        Return Function(oJanela)
+                   Dim oSel As frmSel = TryCast(oJanela, frmSel)
+                   If oSel Is Nothing Then Return False
+                   If lstListas IsNot Nothing Then lstListas.Add(oSel.dtSeleccao)
+                   Dim iLinha As Integer = oSel.dtSeleccao.Rows.Cast(Of DataRow).ToList().FindIndex(Function(o) o(0).ToString() = strCodigo)
+                   If iLinha < 0 Then Return False
+                   oSel.SEL_Escolhe(iLinha)
+                   Return True
+               End Function
+    End Function
+
+End Module
 <CollectionDefinition("Servico")>
 Public Class ColeccaoServico
     Implements ICollectionFixture(Of Servico)

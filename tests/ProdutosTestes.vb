@@ -7,22 +7,16 @@ Public Class ProdutosTestes
         AbreProdutos.Show()
     End Function
 
-    Private Sub Le(ByVal oProdutos As frmProdutos, ByVal strLeitura As String, ByVal eTecla As Keys)
-        oProdutos.txtLeitura.Text = strLeitura
-        oProdutos.frmProdutos_KeyDown(Nothing, New KeyEventArgs(eTecla))
-    End Sub
-
     <Fact>
     Public Sub CodigoMostraStockNasColunasDoEstilo()
         Dim oProdutos As frmProdutos = AbreProdutos()
-        Le(oProdutos, "10001", Keys.Enter)
+        Le(oProdutos, "10001")
 
         Dim dtStock As DataTable = oProdutos.GrelhaProdutos.DataSource
-        Assert.Equal(2, dtStock.Rows.Count)
         Dim oEstilo As DataGridTableStyle = oProdutos.GrelhaProdutos.TableStyles(dtStock.TableName)
         Assert.Equal({"Arm", "Local", "Lote", "Qtd", "DataValidade"}, oEstilo.GridColumnStyles.Cast(Of DataGridColumnStyle).Select(Function(c) c.MappingName))
-        Assert.Equal("A1", oProdutos.GrelhaProdutos(0, 0))
-        Assert.Equal("10-01-2027", oProdutos.GrelhaProdutos(0, 4))
+        Dim iLinha As Integer = dtStock.Rows.Cast(Of DataRow).ToList().FindIndex(Function(o) o("Lote") = "L2611")
+        Assert.Equal({"A1", "L02", "L2611", "60", "02-11-2031"}, Enumerable.Range(0, 5).Select(Function(i) CStr(oProdutos.GrelhaProdutos(iLinha, i))))
         Assert.Equal("10001 - Pescada Filetes Congelado", oProdutos.lblMensagem.Text)
         oProdutos.Close()
     End Sub
@@ -30,19 +24,17 @@ Public Class ProdutosTestes
     <Fact>
     Public Sub SeleccaoComTresLetrasEscolheEPesquisa()
         Dim oProdutos As frmProdutos = AbreProdutos()
-        Dim oLinhas As DataTable = Nothing
-        Dim oJanelas As New Janelas(Sub() Le(oProdutos, "BAC", Keys.F1),
-            Function(oJanela)
-                Dim oSel As frmSel = TryCast(oJanela, frmSel)
-                If oSel Is Nothing Then Return False
-                oLinhas = oSel.dtSeleccao
-                oSel.SEL_Escolhe(0)
-                Return True
-            End Function)
-        Assert.Equal("10002", oLinhas.Rows.Cast(Of DataRow).Single()(0))
+        Dim lstListas As New List(Of DataTable)
+        Dim oJanelas As New Janelas(Sub() Le(oProdutos, "BAC", Keys.F1), Escolhe("10002", lstListas))
+        Assert.Equal("10002", lstListas.Single().Rows.Cast(Of DataRow).Single()(0))
         Assert.Equal("10002", oProdutos.txtLeitura.Text)
-        Assert.Equal(1, CType(oProdutos.GrelhaProdutos.DataSource, DataTable).Rows.Count)
+        Assert.Equal("10002 - Bacalhau Posta Congelado", oProdutos.lblMensagem.Text)
         Assert.Empty(oJanelas.Mensagens)
+
+        ' Closing the list without a pick clears the reading and keeps the grid.
+        oJanelas = New Janelas(Sub() Le(oProdutos, "PES", Keys.F1))
+        Assert.Equal("", oProdutos.txtLeitura.Text)
+        Assert.NotNull(oProdutos.GrelhaProdutos.DataSource)
         oProdutos.Close()
     End Sub
 
@@ -58,7 +50,7 @@ Public Class ProdutosTestes
     Public Sub CodigoDesconhecidoMostraAMensagemDoServico()
         Dim oProdutos As frmProdutos = AbreProdutos()
         ' One digit is a code, not a shortcut: it goes to the service.
-        Dim oJanelas As New Janelas(Sub() Le(oProdutos, "7", Keys.Enter))
+        Dim oJanelas As New Janelas(Sub() Le(oProdutos, "7"))
         Assert.Equal({PreparaCancelado("O produto 7 não existe!")}, oJanelas.Mensagens)
         Assert.Null(oProdutos.GrelhaProdutos.DataSource)
         oProdutos.Close()
@@ -67,14 +59,14 @@ Public Class ProdutosTestes
     <Fact>
     Public Sub AtalhosLimpamESaem()
         Dim oProdutos As frmProdutos = AbreProdutos()
-        Le(oProdutos, "10001", Keys.Enter)
-        Le(oProdutos, "x", Keys.Enter)
+        Le(oProdutos, "10001")
+        Le(oProdutos, "x")
         Assert.Equal("", oProdutos.txtLeitura.Text)
         Assert.NotNull(oProdutos.GrelhaProdutos.DataSource)
-        Le(oProdutos, PRO_ATALHO_LIMPAR, Keys.Enter)
+        Le(oProdutos, PRO_ATALHO_LIMPAR)
         Assert.Null(oProdutos.GrelhaProdutos.DataSource)
         Assert.Equal("", oProdutos.lblMensagem.Text)
-        Le(oProdutos, PRO_ATALHO_SAIR, Keys.Enter)
+        Le(oProdutos, PRO_ATALHO_SAIR)
         Assert.True(oProdutos.IsDisposed)
     End Sub
 

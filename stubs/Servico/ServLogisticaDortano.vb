@@ -77,6 +77,61 @@ Public Class ServLogisticaDortano
         Return New sttResultadoOperacao With {.Resultado = ResultadoOperacao.Cancelado, .Mensagem = strMensagem}
     End Function
 
+    Private Shared Function FaltaDados(ByVal strMensagem As String, ByVal strCampo As String) As sttResultadoOperacao
+        Return New sttResultadoOperacao With {.Resultado = ResultadoOperacao.FaltaDados, .Mensagem = strMensagem, .Campo = strCampo}
+    End Function
+
+    ''' <summary>Adds a row to a table of the data, its columns given in pairs (column, value).</summary>
+    Private Shared Function NovaLinha(ByVal strTabela As String, ByVal ParamArray aCampos() As Object) As DataRow
+        Dim oLinha As DataRow = Dados.Tables(strTabela).NewRow()
+        For i As Integer = 0 To aCampos.Length - 1 Step 2
+            oLinha(CStr(aCampos(i))) = aCampos(i + 1)
+        Next
+        Dados.Tables(strTabela).Rows.Add(oLinha)
+        Return oLinha
+    End Function
+
+    ''' <summary>The number after the highest one of a table's documents in a series.</summary>
+    Private Shared Function ProximoNumero(ByVal strTabela As String, ByVal strSerie As String) As String
+        Return CStr(Linhas(strTabela, "Serie", strSerie).Select(Function(o) CInt(Val(o("Numero")))).DefaultIfEmpty(0).Max() + 1)
+    End Function
+
+    ''' <summary>The next line number of a document's lines.</summary>
+    Private Shared Function ProximaLinha(ByVal lstLinhas As List(Of DataRow)) As String
+        Return CStr(lstLinhas.Select(Function(o) CInt(Val(o("Linha")))).DefaultIfEmpty(0).Max() + 1)
+    End Function
+
+    ''' <summary>The stock of a product's lot in a warehouse and location.</summary>
+    Private Shared Function Stock(ByVal strArmazem As String, ByVal strLocal As String, ByVal strProduto As String, ByVal strLote As String) As Double
+        Return Linhas("Stock", "Armazem", strArmazem, "Local", strLocal, "Produto", strProduto, "Lote", strLote).Sum(Function(o) Val(o("Qtd")))
+    End Function
+
+    ''' <summary>Adds dblQtd (takes, where negative) to the stock of a product's lot in a warehouse and location.</summary>
+    Private Shared Sub MoveStock(ByVal strArmazem As String, ByVal strLocal As String, ByVal strProduto As String, ByVal strLote As String, ByVal dblQtd As Double)
+        Dim oStock As DataRow = Linha("Stock", "Armazem", strArmazem, "Local", strLocal, "Produto", strProduto, "Lote", strLote)
+        If oStock Is Nothing Then oStock = NovaLinha("Stock", "Armazem", strArmazem, "Local", strLocal, "Produto", strProduto, "Lote", strLote, "Qtd", "0")
+        oStock("Qtd") = Numero(Val(oStock("Qtd")) + dblQtd)
+    End Sub
+
+    ''' <summary>Appends what a printer would print to its file under stubs/impressoes/.</summary>
+    Private Shared Sub Imprime(ByVal strImpressora As String, ByVal strTexto As String)
+        Dim strPasta As String = Path.Combine(Pasta(), "impressoes")
+        Directory.CreateDirectory(strPasta)
+        File.AppendAllText(Path.Combine(strPasta, strImpressora & ".txt"), strTexto & vbLf & "----" & vbLf)
+    End Sub
+
+    Private Shared Function Descricao(ByVal oProduto As DataRow) As String
+        Return Trim(oProduto("Descricao1") & " " & oProduto("Descricao2") & " " & oProduto("Descricao3"))
+    End Function
+
+    ''' <summary>A selection list: the rows whose first or second column contains the filter.</summary>
+    Private Shared Function Seleccao(ByVal strFiltro As String, ByVal aColunas() As String, ByVal lstValores As IEnumerable(Of Object())) As DataSet
+        Dim dtSel As DataTable = NovaTabela("Seleccao", aColunas)
+        For Each aValores As Object() In lstValores
+            If InStr(aValores(0) & " " & aValores(1), strFiltro & "", CompareMethod.Text) > 0 Then dtSel.Rows.Add(aValores)
+        Next
+        Return dtSel.DataSet
+    End Function
     ''' <summary>The product whose code or bar code is strProduto.</summary>
     Private Shared Function Produto(ByVal strProduto As String) As DataRow
         Return If(Linha("Produto", "Codigo", strProduto), Linha("Produto", "CodBarras", strProduto))
@@ -114,6 +169,199 @@ Public Class ServLogisticaDortano
         Next
         dsSel = dtSel.DataSet
         Return Sucesso()
+    End Function
+
+#End Region
+
+#Region "Armazéns, produtos, lotes e caixas"
+
+    <WebMethod(), SoapDocumentMethod(NS & "/ValidaArmazem", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>
+    Public Function ValidaArmazem(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByRef strArmazem As String, ByRef strDescricao As String, ByRef blnValidaLocal As Boolean) As sttResultadoOperacao
+        Dim oArmazem As DataRow = Linha("Armazem", "Codigo", strArmazem)
+        If oArmazem Is Nothing Then Return Cancelado("O armazém " & strArmazem & " não existe!")
+        strArmazem = oArmazem("Codigo")
+        strDescricao = oArmazem("Descricao")
+        blnValidaLocal = oArmazem("ValidaLocal") = "S"
+        Return Sucesso()
+    End Function
+
+    <WebMethod(), SoapDocumentMethod(NS & "/ValidaLocal", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>
+    Public Function ValidaLocal(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByRef strLocal As String, ByVal strArmazem As String, ByRef strDescricao As String) As sttResultadoOperacao
+        Dim oLocal As DataRow = Linha("Local", "Armazem", strArmazem, "Codigo", strLocal)
+        If oLocal Is Nothing Then Return Cancelado("O local " & strLocal & " não existe no armazém " & strArmazem & "!")
+        strLocal = oLocal("Codigo")
+        strDescricao = oLocal("Descricao")
+        Return Sucesso()
+    End Function
+
+    ''' <summary>
+    ''' The product of a code, a product's bar code or a box's bar code (which also names the box),
+    ''' with what it is sold in: its boxes (the one box it has, or the one read), its lot and unit.
+    ''' </summary>
+    <WebMethod(), SoapDocumentMethod(NS & "/ValidaProdutoOrigemInterna", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>
+    Public Function ValidaProdutoOrigemInterna(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByRef strProduto As String, ByVal strArmazem As String, ByRef strTipoProduto As String, ByRef iPesoLiquidoEscorrido As Integer, ByRef dblPercentagemAgua As Double, ByRef dbPercentagemRecMP As Double, ByRef strUnidStk As String, ByRef strDescricao1 As String, ByRef strDescricao2 As String, ByRef strDescricao3 As String, ByRef strDescricao4 As String, ByRef strDescricao5 As String, ByRef blnTemCaixasM As Boolean, ByRef blnTemVariasCaixasM As Boolean, ByRef strCaixaM As String, ByRef strDescCaixaM As String, ByRef dblQtdCaixaM As Double, ByRef strCodBarras As String, ByRef blnTemLote As Boolean, ByRef iTipoLote As Integer, ByRef intPesoVariavel As Integer, ByRef strApresentacao As String) As sttResultadoOperacao
+        Dim oCaixaLida As DataRow = Linha("CaixaM", "CodBarras", strProduto)
+        Dim oProduto As DataRow = Produto(If(oCaixaLida Is Nothing, strProduto, oCaixaLida("Produto")))
+        If oProduto Is Nothing Then Return Cancelado("O produto " & strProduto & " não existe!")
+        strProduto = oProduto("Codigo")
+        strTipoProduto = oProduto("Tipo")
+        strUnidStk = oProduto("UnidStk")
+        strDescricao1 = oProduto("Descricao1")
+        strDescricao2 = oProduto("Descricao2")
+        strDescricao3 = oProduto("Descricao3")
+        strDescricao4 = oProduto("Descricao4")
+        strDescricao5 = oProduto("Descricao5")
+        blnTemLote = oProduto("TemLote") = "S"
+        iTipoLote = Val(oProduto("TipoLote"))
+        intPesoVariavel = Val(oProduto("PesoVariavel"))
+        strApresentacao = oProduto("Apresentacao")
+        Dim lstCaixas As List(Of DataRow) = Linhas("CaixaM", "Produto", strProduto)
+        blnTemCaixasM = lstCaixas.Count > 0
+        blnTemVariasCaixasM = lstCaixas.Count > 1
+        Dim oCaixa As DataRow = If(oCaixaLida, If(lstCaixas.Count = 1, lstCaixas(0), Linha("CaixaM", "Produto", strProduto, "Codigo", strCaixaM)))
+        strCaixaM = If(oCaixa Is Nothing, "", oCaixa("Codigo"))
+        strDescCaixaM = If(oCaixa Is Nothing, "", oCaixa("Descricao"))
+        dblQtdCaixaM = If(oCaixa Is Nothing, 0, Val(oCaixa("Qtd")))
+        strCodBarras = If(oCaixa Is Nothing, oProduto("CodBarras"), oCaixa("CodBarras"))
+        Return Sucesso()
+    End Function
+
+    <WebMethod(), SoapDocumentMethod(NS & "/ValidaLote", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>
+    Public Function ValidaLote(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByVal strProduto As String, ByRef strLote As String, ByRef dtmDataProducao As Date, ByRef dtmDataValidade As Date, ByRef strImpValidade As String) As sttResultadoOperacao
+        Dim oLote As DataRow = Linha("Lote", "Produto", strProduto, "Lote", strLote)
+        If oLote Is Nothing Then Return Cancelado("O lote " & strLote & " não existe para o produto " & strProduto & "!")
+        strLote = oLote("Lote")
+        dtmDataProducao = Data(oLote("DataProducao"))
+        dtmDataValidade = Data(oLote("DataValidade"))
+        strImpValidade = oLote("ImpValidade")
+        Return Sucesso()
+    End Function
+
+    <WebMethod(), SoapDocumentMethod(NS & "/ValidaCaixaM", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>
+    Public Function ValidaCaixaM(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByVal strProduto As String, ByRef strCaixaM As String, ByRef strDescricao As String, ByRef dblQtd As Double, ByRef strCodBarras As String) As sttResultadoOperacao
+        Dim oCaixa As DataRow = If(Linha("CaixaM", "Produto", strProduto, "Codigo", strCaixaM), Linha("CaixaM", "Produto", strProduto, "CodBarras", strCaixaM))
+        If oCaixa Is Nothing Then Return Cancelado("A caixa " & strCaixaM & " não existe para o produto " & strProduto & "!")
+        strCaixaM = oCaixa("Codigo")
+        strDescricao = oCaixa("Descricao")
+        dblQtd = Val(oCaixa("Qtd"))
+        strCodBarras = oCaixa("CodBarras")
+        Return Sucesso()
+    End Function
+
+    <WebMethod(), SoapDocumentMethod(NS & "/ImprimeEtiqueta", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>
+    Public Function ImprimeEtiqueta(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByVal strImpressora As String, ByVal intNumEmpresa As Integer, ByVal strProduto As String, ByVal strTipoProduto As String, ByVal iPesoLiquidoEscorrido As Integer, ByVal dblPercentagemAgua As Double, ByVal strUnidStk As String, ByVal strDescProduto1 As String, ByVal strDescProduto2 As String, ByVal strDescProduto3 As String, ByVal strDescProduto4 As String, ByVal strDescProduto5 As String, ByVal dblQtd As Double, ByVal strLote As String, ByVal datDataProducao As Date, ByVal datDataValidade As Date, ByVal intVolumes As Integer, ByVal strCaixaM As String, ByVal strDescCaixaM As String, ByVal blnImprimeA4 As Boolean, ByVal strImpressoraA4 As String, ByVal strCodBarras As String, ByVal strDocOrigem As String, ByVal dsEmpresa As DataSet, ByVal strImpValidade As String, ByVal strImpProducao As String, ByVal strDescricaoArtePesca As String, ByVal strDescricaoSubzonaCaptura As String, ByVal strIngredientes As String) As sttResultadoOperacao
+        If Produto(strProduto) Is Nothing Then Return Cancelado("O produto " & strProduto & " não existe!")
+        Imprime(strImpressora, "Etiqueta " & strDocOrigem & vbLf & strProduto & " " & Trim(strDescProduto1 & " " & strDescProduto2 & " " & strDescProduto3) & vbLf &
+                "Lote " & strLote & If(strImpValidade = "N", "", " Validade " & Format(datDataValidade, "dd-MM-yyyy")) & vbLf &
+                "Qtd " & Numero(dblQtd) & " " & strUnidStk & " Volumes " & intVolumes & " Caixa " & strCaixaM & " " & strDescCaixaM & vbLf & strCodBarras)
+        Return Sucesso()
+    End Function
+
+#End Region
+
+#Region "Transferências"
+
+    ''' <summary>A transfer's lines, and their sums by origin, destination, product and lot.</summary>
+    <WebMethod(), SoapDocumentMethod(NS & "/TRA_ValidaTransferencia", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>
+    Public Function TRA_ValidaTransferencia(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByVal strSerie As String, ByRef strTransferencia As String, ByRef dsProdutosTransferencia As DataSet, ByRef dsResumoTransferencia As DataSet) As sttResultadoOperacao
+        If Linha("Transferencia", "Serie", strSerie, "Numero", strTransferencia) Is Nothing Then Return Cancelado("A transferência " & strTransferencia & " não existe na série " & strSerie & "!")
+        Dim dtProdutos As DataTable = NovaTabela("ProdutosTransferencia", "Linha", "ArmOrigem", "Local", "ArmDest", "LocalDest", "CodProdOrigem", "DescProduto", "LoteOrigem", "Volumes", "CaixasM", "QtdOrigem", "UnidStk")
+        Dim dtResumo As DataTable = NovaTabela("ResumoTransferencia", "ArmOrigem", "Local", "ArmDest", "LocalDest", "CodProdOrigem", "DescProduto", "LoteOrigem", "Volumes", "QtdOrigem", "UnidStk")
+        For Each oLinha As DataRow In Linhas("TransferenciaLinha", "Numero", strTransferencia)
+            Dim oProduto As DataRow = Produto(oLinha("Produto"))
+            dtProdutos.Rows.Add(oLinha("Linha"), oLinha("ArmOrigem"), oLinha("LocalOrigem"), oLinha("ArmDestino"), oLinha("LocalDestino"), oLinha("Produto"), Descricao(oProduto), oLinha("Lote"), oLinha("Volumes"), oLinha("CaixaM"), oLinha("Qtd"), oProduto("UnidStk"))
+        Next
+        For Each oGrupo In dtProdutos.Rows.Cast(Of DataRow).GroupBy(Function(o) String.Join("|", o("ArmOrigem"), o("Local"), o("ArmDest"), o("LocalDest"), o("CodProdOrigem"), o("LoteOrigem")))
+            Dim o As DataRow = oGrupo.First()
+            dtResumo.Rows.Add(o("ArmOrigem"), o("Local"), o("ArmDest"), o("LocalDest"), o("CodProdOrigem"), o("DescProduto"), o("LoteOrigem"), Numero(oGrupo.Sum(Function(x) Val(x("Volumes")))), Numero(oGrupo.Sum(Function(x) Val(x("QtdOrigem")))), o("UnidStk"))
+        Next
+        dsProdutosTransferencia = dtProdutos.DataSet
+        dsResumoTransferencia = dtResumo.DataSet
+        Return Sucesso()
+    End Function
+
+    ''' <summary>
+    ''' Adds a line to a transfer, opening a new one in the series when none is given, and moves the
+    ''' stock from origin to destination; the transfer's number comes back in ValorRetorno.
+    ''' </summary>
+    <WebMethod(), SoapDocumentMethod(NS & "/TRA_Transferencia", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>
+    Public Function TRA_Transferencia(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByVal strDocumento As String, ByVal strProduto As String, ByVal iTipoLote As Integer, ByVal strArmazemOrigem As String, ByVal strLote As String, ByVal dblQtd As Double, ByVal dblVolumes As Double, ByVal strLocalOrigem As String, ByVal strSerie As String, ByVal strCaixaM As String, ByVal strArmazemDestino As String, ByVal strLocalDestino As String) As sttResultadoOperacao
+        If dblQtd <= 0 Then Return FaltaDados("Falta a quantidade a transferir!", "Qtd")
+        If Produto(strProduto) Is Nothing Then Return Cancelado("O produto " & strProduto & " não existe!")
+        If Linha("Armazem", "Codigo", strArmazemDestino) Is Nothing Then Return Cancelado("O armazém " & strArmazemDestino & " não existe!")
+        If Stock(strArmazemOrigem, strLocalOrigem, strProduto, strLote) < dblQtd Then Return Cancelado("Stock insuficiente do produto " & strProduto & " lote " & strLote & " em " & Trim(strArmazemOrigem & " " & strLocalOrigem) & "!")
+        If strDocumento = "" Then
+            strDocumento = ProximoNumero("Transferencia", strSerie)
+            NovaLinha("Transferencia", "Serie", strSerie, "Numero", strDocumento, "Data", Format(Date.Today, "yyyy-MM-dd"))
+        ElseIf Linha("Transferencia", "Serie", strSerie, "Numero", strDocumento) Is Nothing Then
+            Return Cancelado("A transferência " & strDocumento & " não existe na série " & strSerie & "!")
+        End If
+        NovaLinha("TransferenciaLinha", "Numero", strDocumento, "Linha", ProximaLinha(Linhas("TransferenciaLinha", "Numero", strDocumento)), "ArmOrigem", strArmazemOrigem, "LocalOrigem", strLocalOrigem, "ArmDestino", strArmazemDestino, "LocalDestino", strLocalDestino, "Produto", strProduto, "Lote", strLote, "Volumes", Numero(dblVolumes), "CaixaM", strCaixaM, "Qtd", Numero(dblQtd))
+        MoveStock(strArmazemOrigem, strLocalOrigem, strProduto, strLote, -dblQtd)
+        MoveStock(strArmazemDestino, strLocalDestino, strProduto, strLote, dblQtd)
+        Return Sucesso(strDocumento)
+    End Function
+
+    <WebMethod(), SoapDocumentMethod(NS & "/TRA_AnularLinhaTransferencia", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>
+    Public Function TRA_AnularLinhaTransferencia(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByVal strDocumento As String, ByVal iLinha As Integer) As sttResultadoOperacao
+        Dim oLinha As DataRow = Linha("TransferenciaLinha", "Numero", strDocumento, "Linha", CStr(iLinha))
+        If oLinha Is Nothing Then Return Cancelado("A linha " & iLinha & " da transferência " & strDocumento & " não existe!")
+        MoveStock(oLinha("ArmDestino"), oLinha("LocalDestino"), oLinha("Produto"), oLinha("Lote"), -Val(oLinha("Qtd")))
+        MoveStock(oLinha("ArmOrigem"), oLinha("LocalOrigem"), oLinha("Produto"), oLinha("Lote"), Val(oLinha("Qtd")))
+        oLinha.Table.Rows.Remove(oLinha)
+        Return Sucesso()
+    End Function
+
+    'Passos do ecrã de transferências (intAccao do cliente), que chegam como iAtalho
+    Private Const TRA_PASSO_TRANSFERENCIA As Integer = 1, TRA_PASSO_ARMORIGEM As Integer = 2, TRA_PASSO_LOCALORIGEM As Integer = 3, TRA_PASSO_ARMDESTINO As Integer = 4, TRA_PASSO_LOCALDESTINO As Integer = 5, TRA_PASSO_PRODUTO As Integer = 6, TRA_PASSO_LOTE As Integer = 7, TRA_PASSO_CAIXAM As Integer = 9
+
+    ''' <summary>The choices for a step of the transfer screen, filtered by the reading.</summary>
+    <WebMethod(), SoapDocumentMethod(NS & "/TRA_ObtemDadosSeleccao", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>
+    Public Function TRA_ObtemDadosSeleccao(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByVal iAtalho As Integer, ByVal strSerie As String, ByVal strProduto As String, ByVal strArmOrigem As String, ByVal strLocalOrigem As String, ByVal strArmDestino As String, ByVal strLote As String, ByVal strFiltro As String, ByVal blnValidadeNaoUltrapassada As Boolean, ByVal blnComExistencia As Boolean, ByRef dsSel As DataSet) As sttResultadoOperacao
+        Select Case iAtalho
+            Case TRA_PASSO_TRANSFERENCIA
+                dsSel = Seleccao(strFiltro, {"Transferencia", "Data"}, Linhas("Transferencia", "Serie", strSerie).Select(Function(o) New Object() {o("Numero"), o("Data")}))
+            Case TRA_PASSO_ARMORIGEM, TRA_PASSO_ARMDESTINO
+                dsSel = SeleccaoArmazens(strFiltro)
+            Case TRA_PASSO_LOCALORIGEM, TRA_PASSO_LOCALDESTINO
+                dsSel = SeleccaoLocais(If(iAtalho = TRA_PASSO_LOCALORIGEM, strArmOrigem, strArmDestino), strFiltro)
+            Case TRA_PASSO_PRODUTO
+                dsSel = SeleccaoProdutos(strArmOrigem, strLocalOrigem, strFiltro, blnComExistencia)
+            Case TRA_PASSO_LOTE
+                dsSel = SeleccaoLotes(strProduto, strArmOrigem, strLocalOrigem, strFiltro, blnValidadeNaoUltrapassada, blnComExistencia)
+            Case TRA_PASSO_CAIXAM
+                dsSel = SeleccaoCaixas(strProduto, strFiltro)
+            Case Else
+                Return Cancelado("Este passo não tem lista!")
+        End Select
+        Return Sucesso()
+    End Function
+
+    Private Shared Function SeleccaoArmazens(ByVal strFiltro As String) As DataSet
+        Return Seleccao(strFiltro, {"Armazem", "Descricao"}, From o As DataRow In Dados.Tables("Armazem").Rows Select New Object() {o("Codigo"), o("Descricao")})
+    End Function
+
+    Private Shared Function SeleccaoLocais(ByVal strArmazem As String, ByVal strFiltro As String) As DataSet
+        Return Seleccao(strFiltro, {"Local", "Descricao"}, Linhas("Local", "Armazem", strArmazem).Select(Function(o) New Object() {o("Codigo"), o("Descricao")}))
+    End Function
+
+    ''' <summary>The products, only those with stock in a warehouse and location where blnComExistencia.</summary>
+    Private Shared Function SeleccaoProdutos(ByVal strArmazem As String, ByVal strLocal As String, ByVal strFiltro As String, ByVal blnComExistencia As Boolean) As DataSet
+        Return Seleccao(strFiltro, {"Produto", "Descricao"}, From o As DataRow In Dados.Tables("Produto").Rows
+                                                             Where Not blnComExistencia OrElse Linhas("Stock", "Armazem", strArmazem, "Local", strLocal, "Produto", o("Codigo")).Any(Function(x) Val(x("Qtd")) > 0)
+                                                             Select New Object() {o("Codigo"), Descricao(o)})
+    End Function
+
+    ''' <summary>A product's lots with their validity and stock in a warehouse and location.</summary>
+    Private Shared Function SeleccaoLotes(ByVal strProduto As String, ByVal strArmazem As String, ByVal strLocal As String, ByVal strFiltro As String, ByVal blnValidadeNaoUltrapassada As Boolean, ByVal blnComExistencia As Boolean) As DataSet
+        Return Seleccao(strFiltro, {"Lote", "Validade", "Qtd"}, From o As DataRow In Linhas("Lote", "Produto", strProduto)
+                                                                Let dblQtd = Stock(strArmazem, strLocal, strProduto, o("Lote"))
+                                                                Where (Not blnValidadeNaoUltrapassada OrElse Data(o("DataValidade")) >= Date.Today) AndAlso (Not blnComExistencia OrElse dblQtd > 0)
+                                                                Select New Object() {o("Lote"), Format(Data(o("DataValidade")), "dd-MM-yyyy"), Numero(dblQtd)})
+    End Function
+
+    Private Shared Function SeleccaoCaixas(ByVal strProduto As String, ByVal strFiltro As String) As DataSet
+        Return Seleccao(strFiltro, {"CaixaM", "Descricao", "Qtd"}, Linhas("CaixaM", "Produto", strProduto).Select(Function(o) New Object() {o("Codigo"), o("Descricao"), o("Qtd")}))
     End Function
 
 #End Region
