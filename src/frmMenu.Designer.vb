@@ -15,10 +15,12 @@ Partial Class frmMenu
     Friend WithEvents lblTitulo As System.Windows.Forms.Label
     Friend WithEvents btnProdutos As System.Windows.Forms.Button
     Friend WithEvents btnTransferencia As System.Windows.Forms.Button
+    Friend WithEvents btnCargaCriar As System.Windows.Forms.Button
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.lblTitulo = New System.Windows.Forms.Label
         Me.btnProdutos = New System.Windows.Forms.Button
         Me.btnTransferencia = New System.Windows.Forms.Button
+        Me.btnCargaCriar = New System.Windows.Forms.Button
         Me.SuspendLayout()
         '
         'lblTitulo
@@ -47,12 +49,21 @@ Partial Class frmMenu
         Me.btnTransferencia.TabIndex = 1
         Me.btnTransferencia.Text = "Transferência de Stock"
         '
+        'btnCargaCriar
+        '
+        Me.btnCargaCriar.Location = New System.Drawing.Point(20, 105)
+        Me.btnCargaCriar.Name = "btnCargaCriar"
+        Me.btnCargaCriar.Size = New System.Drawing.Size(200, 30)
+        Me.btnCargaCriar.TabIndex = 2
+        Me.btnCargaCriar.Text = "Criar Carga"
+        '
         'frmMenu
         '
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(189, Byte), Integer), CType(CType(208, Byte), Integer), CType(CType(248, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(240, 294)
         Me.Controls.Add(Me.btnProdutos)
         Me.Controls.Add(Me.btnTransferencia)
+        Me.Controls.Add(Me.btnCargaCriar)
         Me.Controls.Add(Me.lblTitulo)
         Me.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular)
         Me.Name = "frmMenu"

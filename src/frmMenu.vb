@@ -16,4 +16,8 @@ Public Class frmMenu
         AbreEcra(New frmTransferencia)
     End Sub
 
+    Private Sub btnCargaCriar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCargaCriar.Click
+        AbreEcra(New frmCargaCriar)
+    End Sub
+
 End Class

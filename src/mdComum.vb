@@ -15,6 +15,10 @@ Module mdComum
     Public gstr_TRA_ApresentacaoVolumes0 As String = ""
     Public gstr_TRA_ApresentacaoVolumes1 As String = ""
     Public gstr_TRA_ApresentacaoCxM2 As String = ""
+    Public gstrImpressoraResumo As String = ""
+    Public gstr_CAR_SerieCarga As String = ""
+    Public gstr_CAR_SerieEncomenda As String = ""
+    Public gint_CAR_NumDias As Integer
 
     'Prefixos das etiquetas: GS1-128 com o GTIN do artigo (AI 01) ou do conteúdo (AI 02), EAN-13, e
     'EAN-13 de peso variável (valor com três casas decimais) ou de quantidade variável (duas casas)
@@ -42,6 +46,10 @@ Module mdComum
         gstr_TRA_ApresentacaoVolumes0 = oDefinicoes("TRA_ApresentacaoVolumes0")
         gstr_TRA_ApresentacaoVolumes1 = oDefinicoes("TRA_ApresentacaoVolumes1")
         gstr_TRA_ApresentacaoCxM2 = oDefinicoes("TRA_ApresentacaoCxM2")
+        gstrImpressoraResumo = oDefinicoes("ImpressoraResumo")
+        gstr_CAR_SerieCarga = oDefinicoes("CAR_SerieCarga")
+        gstr_CAR_SerieEncomenda = oDefinicoes("CAR_SerieEncomenda")
+        gint_CAR_NumDias = Val(oDefinicoes("CAR_NumDias"))
         Dim strUrl As String = oDefinicoes("UrlServico")
         wsServicoLogisticaDortano = New wsLogisticaDortano.ServLogisticaDortano
         wsServicoLogisticaDortano.Url = strUrl

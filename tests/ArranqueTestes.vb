@@ -18,7 +18,7 @@ Public Class ArranqueTestes
                                                                            Return False
                                                                        End Function)
         Next
-        Assert.Equal({"frmProdutos", "frmTransferencia"}, lstAbertos.OrderBy(Function(o) o))
+        Assert.Equal({"frmCargaCriar", "frmProdutos", "frmTransferencia"}, lstAbertos.OrderBy(Function(o) o))
         oMenu.Close()
     End Sub
 

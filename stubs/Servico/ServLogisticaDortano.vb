@@ -366,4 +366,188 @@ Public Class ServLogisticaDortano
 
 #End Region
 
+#Region "Criar carga"
+
+    ''' <summary>Why an order can't join a load (Nothing when it can): it must exist, be of the
+    ''' load's distributor, no older than intNumDias (where given) and in no other load.</summary>
+    Private Shared Function EncomendaRecusada(ByVal strEncomenda As String, ByVal strDistribuidor As String, ByVal strCarga As String, Optional ByVal intNumDias As Integer = -1) As String
+        Dim oEncomenda As DataRow = Linha("Encomenda", "Numero", strEncomenda)
+        If oEncomenda Is Nothing Then Return "A encomenda " & strEncomenda & " não existe!"
+        If UCase(oEncomenda("Distribuidor")) <> UCase(strDistribuidor) Then Return "A encomenda " & strEncomenda & " não é do distribuidor " & strDistribuidor & "!"
+        If intNumDias >= 0 AndAlso Val(oEncomenda("Dias")) > intNumDias Then Return "A encomenda " & strEncomenda & " tem mais de " & intNumDias & " dias!"
+        Dim oNoutra As DataRow = Linhas("CargaEncomenda", "Encomenda", strEncomenda).FirstOrDefault(Function(o) o("Carga").ToString() <> strCarga)
+        If oNoutra IsNot Nothing Then Return "A encomenda " & strEncomenda & " já está na carga " & oNoutra("Carga") & "!"
+        Return Nothing
+    End Function
+
+    ''' <summary>The lines of a load's orders, with what the load has picked of each.</summary>
+    Private Shared Function LinhasEncomendas(ByVal strCarga As String, ByVal lstEncomendas As IEnumerable(Of String)) As DataSet
+        Dim dtLinhas As DataTable = NovaTabela("LinhasEncomendas", "Encomenda", "Linha", "Produto", "Descricao", "Qtd", "QtdRecolhida")
+        For Each strEncomenda As String In lstEncomendas
+            For Each oLinha As DataRow In Linhas("LinhaEncomenda", "Numero", strEncomenda)
+                Dim dblRecolhida As Double = Linhas("Recolha", "Carga", strCarga, "Encomenda", strEncomenda, "Produto", oLinha("Produto")).Sum(Function(o) Val(o("Qtd")))
+                dtLinhas.Rows.Add(strEncomenda, oLinha("Linha"), oLinha("Produto"), Descricao(Produto(oLinha("Produto"))), oLinha("Qtd"), Numero(dblRecolhida))
+            Next
+        Next
+        Return dtLinhas.DataSet
+    End Function
+
+    Private Shared Function EncomendasDe(ByVal dsEncomendas As DataSet) As List(Of String)
+        Return dsEncomendas.Tables(0).Rows.Cast(Of DataRow).Select(Function(o) o("Encomenda").ToString()).ToList()
+    End Function
+
+    ''' <summary>What is missing or unknown among a load's vehicle, date, hour and orders.</summary>
+    Private Shared Function CargaIncompleta(ByVal strDistribuidor As String, ByVal strViatura As String, ByVal dtmData As Date, ByVal dtmHora As Date, ByVal lstEncomendas As List(Of String), ByVal strCarga As String) As sttResultadoOperacao
+        If strViatura = "" Then Return FaltaDados("Falta a viatura da carga!", "Viatura")
+        If Linha("Viatura", "Matricula", strViatura) Is Nothing Then Return Cancelado("A viatura " & strViatura & " não existe!")
+        If dtmData = Date.MinValue Then Return FaltaDados("Falta a data da carga!", "Data")
+        If dtmHora = Date.MinValue Then Return FaltaDados("Falta a hora da carga!", "Hora")
+        If lstEncomendas.Count = 0 Then Return FaltaDados("A carga não tem encomendas!", "Encomenda")
+        For Each strEncomenda As String In lstEncomendas
+            Dim strRecusa As String = EncomendaRecusada(strEncomenda, strDistribuidor, strCarga)
+            If strRecusa IsNot Nothing Then Return Cancelado(strRecusa)
+        Next
+        Return Nothing
+    End Function
+
+    Private Shared Sub GuardaEncomendas(ByVal strCarga As String, ByVal lstEncomendas As List(Of String))
+        For Each oLinha As DataRow In Linhas("CargaEncomenda", "Carga", strCarga)
+            oLinha.Table.Rows.Remove(oLinha)
+        Next
+        For Each strEncomenda As String In lstEncomendas
+            NovaLinha("CargaEncomenda", "Carga", strCarga, "Encomenda", strEncomenda)
+        Next
+    End Sub
+
+    <WebMethod(), SoapDocumentMethod(NS & "/CAR_CRI_ValidaCarga", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Bare)>
+    Public Function CAR_CRI_ValidaCarga(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByVal strSerie As String, ByRef strCarga As String, ByRef strEstado As String, ByRef strDescEstado As String, ByRef strDistribuidor As String, ByRef strDescDistribuidor As String, ByRef strMatricula As String, ByRef strDescMatricula As String, ByRef strDataCarga As String, ByRef strHoraCarga As String, ByRef dsEncomendas As DataSet, ByRef dsLinhasEncomendas As DataSet, ByRef strIdTransaccao As String) As sttResultadoOperacao
+        Dim oCarga As DataRow = Linha("Carga", "Serie", strSerie, "Numero", strCarga)
+        If oCarga Is Nothing Then Return Cancelado("A carga " & strCarga & " não existe na série " & strSerie & "!")
+        strEstado = oCarga("Estado")
+        strDescEstado = If(strEstado = "A", "Aberta", "Finalizada")
+        strDistribuidor = oCarga("Distribuidor")
+        strDescDistribuidor = Linha("Distribuidor", "Codigo", strDistribuidor)("Descricao")
+        strMatricula = oCarga("Viatura")
+        strDescMatricula = Linha("Viatura", "Matricula", strMatricula)("Descricao")
+        strDataCarga = Format(Data(oCarga("Data")), "dd-MM-yyyy")
+        strHoraCarga = oCarga("Hora")
+        strIdTransaccao = oCarga("IdTransaccao")
+        Dim lstEncomendas As List(Of String) = Linhas("CargaEncomenda", "Carga", strCarga).Select(Function(o) o("Encomenda").ToString()).ToList()
+        Dim dtEncomendas As DataTable = NovaTabela("Encomendas", "Encomenda")
+        lstEncomendas.ForEach(Sub(e) dtEncomendas.Rows.Add(e))
+        dsEncomendas = dtEncomendas.DataSet
+        dsLinhasEncomendas = LinhasEncomendas(strCarga, lstEncomendas)
+        Return Sucesso()
+    End Function
+
+    <WebMethod(), SoapDocumentMethod(NS & "/CAR_CRI_ValidaDistribuidor", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Bare)>
+    Public Function CAR_CRI_ValidaDistribuidor(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByRef strDistribuidor As String, ByRef strDescDistribuidor As String) As sttResultadoOperacao
+        Dim oDistribuidor As DataRow = Linha("Distribuidor", "Codigo", strDistribuidor)
+        If oDistribuidor Is Nothing Then Return Cancelado("O distribuidor " & strDistribuidor & " não existe!")
+        strDistribuidor = oDistribuidor("Codigo")
+        strDescDistribuidor = oDistribuidor("Descricao")
+        Return Sucesso()
+    End Function
+
+    <WebMethod(), SoapDocumentMethod(NS & "/CAR_CRI_ValidaViatura", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Bare)>
+    Public Function CAR_CRI_ValidaViatura(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByRef strViatura As String, ByRef strDescViatura As String) As sttResultadoOperacao
+        Dim oViatura As DataRow = Linha("Viatura", "Matricula", strViatura)
+        If oViatura Is Nothing Then Return Cancelado("A viatura " & strViatura & " não existe!")
+        strViatura = oViatura("Matricula")
+        strDescViatura = oViatura("Descricao")
+        Return Sucesso()
+    End Function
+
+    <WebMethod(), SoapDocumentMethod(NS & "/CAR_CRI_ValidaEncomenda", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Bare)>
+    Public Function CAR_CRI_ValidaEncomenda(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByVal strCarga As String, ByVal strDistribuidor As String, ByVal intNumDias As Integer, ByVal strSerieEncomenda As String, ByRef strEncomenda As String) As sttResultadoOperacao
+        If Linha("Encomenda", "Serie", strSerieEncomenda, "Numero", strEncomenda) Is Nothing Then Return Cancelado("A encomenda " & strEncomenda & " não existe na série " & strSerieEncomenda & "!")
+        Dim strRecusa As String = EncomendaRecusada(strEncomenda, strDistribuidor, strCarga, intNumDias)
+        Return If(strRecusa Is Nothing, Sucesso(), Cancelado(strRecusa))
+    End Function
+
+    <WebMethod(), SoapDocumentMethod(NS & "/CAR_CRI_PesquisaLinhasEncomendasCarga", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Bare)>
+    Public Function CAR_CRI_PesquisaLinhasEncomendasCarga(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByVal strCarga As String, ByVal dsEncomendas As DataSet, ByRef dsLinhasEncomendas As DataSet) As sttResultadoOperacao
+        dsLinhasEncomendas = LinhasEncomendas(strCarga, EncomendasDe(dsEncomendas))
+        Return Sucesso()
+    End Function
+
+    'Passos do ecrã de criar carga (intAccao do cliente), que chegam como iAtalho
+    Private Const CAR_CRI_PASSO_CARGA As Integer = 1, CAR_CRI_PASSO_DISTRIBUIDOR As Integer = 2, CAR_CRI_PASSO_VIATURA As Integer = 3, CAR_CRI_PASSO_ENCOMENDA As Integer = 6
+
+    <WebMethod(), SoapDocumentMethod(NS & "/CAR_CRI_ObtemDadosSeleccao", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Bare)>
+    Public Function CAR_CRI_ObtemDadosSeleccao(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByVal iAtalho As Integer, ByVal strCarga As String, ByVal strDistribuidor As String, ByVal strMatricula As String, ByVal strFiltro As String, ByVal intNumDias As Integer, ByVal strSerie As String, ByRef dsSel As DataSet) As sttResultadoOperacao
+        Select Case iAtalho
+            Case CAR_CRI_PASSO_CARGA
+                dsSel = Seleccao(strFiltro, {"Carga", "Distribuidor", "Data", "Estado"}, Linhas("Carga", "Serie", strSerie).Select(Function(o) New Object() {o("Numero"), o("Distribuidor"), o("Data"), o("Estado")}))
+            Case CAR_CRI_PASSO_DISTRIBUIDOR
+                dsSel = Seleccao(strFiltro, {"Distribuidor", "Descricao"}, From o As DataRow In Dados.Tables("Distribuidor").Rows Select New Object() {o("Codigo"), o("Descricao")})
+            Case CAR_CRI_PASSO_VIATURA
+                dsSel = Seleccao(strFiltro, {"Viatura", "Descricao"}, From o As DataRow In Dados.Tables("Viatura").Rows Select New Object() {o("Matricula"), o("Descricao")})
+            Case CAR_CRI_PASSO_ENCOMENDA
+                dsSel = Seleccao(strFiltro, {"Encomenda", "Cliente", "Data"}, From o As DataRow In Dados.Tables("Encomenda").Rows
+                                                                             Where EncomendaRecusada(o("Numero"), strDistribuidor, strCarga, intNumDias) Is Nothing
+                                                                             Select New Object() {o("Numero"), o("Cliente"), Format(Date.Today.AddDays(-Val(o("Dias"))), "dd-MM-yyyy")})
+            Case Else
+                Return Cancelado("Este passo não tem lista!")
+        End Select
+        Return Sucesso()
+    End Function
+
+    ''' <summary>Creates a load, the next number of the series, with its orders; the number comes back in ValorRetorno.</summary>
+    <WebMethod(), SoapDocumentMethod(NS & "/CAR_CRI_CriarCarga", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Bare)>
+    Public Function CAR_CRI_CriarCarga(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByVal strSerie As String, ByVal strDistribuidor As String, ByVal strViatura As String, ByVal dtmData As Date, ByVal dtmHora As Date, ByVal dsEncomendas As DataSet) As sttResultadoOperacao
+        If strDistribuidor = "" Then Return FaltaDados("Falta o distribuidor da carga!", "Distribuidor")
+        If Linha("Distribuidor", "Codigo", strDistribuidor) Is Nothing Then Return Cancelado("O distribuidor " & strDistribuidor & " não existe!")
+        Dim lstEncomendas As List(Of String) = EncomendasDe(dsEncomendas)
+        Dim oFalta As sttResultadoOperacao = CargaIncompleta(strDistribuidor, strViatura, dtmData, dtmHora, lstEncomendas, "")
+        If oFalta IsNot Nothing Then Return oFalta
+        Dim strCarga As String = ProximoNumero("Carga", strSerie)
+        NovaLinha("Carga", "Serie", strSerie, "Numero", strCarga, "Distribuidor", UCase(strDistribuidor), "Viatura", UCase(strViatura), "Data", Format(dtmData, "yyyy-MM-dd"), "Hora", Format(dtmHora, "HH:mm"), "Estado", "A", "IdTransaccao", strSerie & "-" & strCarga)
+        GuardaEncomendas(strCarga, lstEncomendas)
+        Return Sucesso(strCarga)
+    End Function
+
+    ''' <summary>Saves an open load's vehicle, date, hour and orders; an order with picks can't leave it.</summary>
+    <WebMethod(), SoapDocumentMethod(NS & "/CAR_CRI_AlterarCarga", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Bare)>
+    Public Function CAR_CRI_AlterarCarga(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByVal strSerie As String, ByVal strCarga As String, ByVal strViatura As String, ByVal dtmData As Date, ByVal dtmHora As Date, ByVal dsEncomendas As DataSet) As sttResultadoOperacao
+        Dim oCarga As DataRow = Linha("Carga", "Serie", strSerie, "Numero", strCarga)
+        If oCarga Is Nothing Then Return Cancelado("A carga " & strCarga & " não existe na série " & strSerie & "!")
+        If oCarga("Estado") <> "A" Then Return Cancelado("A carga " & strCarga & " está finalizada!")
+        Dim lstEncomendas As List(Of String) = EncomendasDe(dsEncomendas)
+        Dim oFalta As sttResultadoOperacao = CargaIncompleta(oCarga("Distribuidor"), strViatura, dtmData, dtmHora, lstEncomendas, strCarga)
+        If oFalta IsNot Nothing Then Return oFalta
+        For Each oRecolha As DataRow In Linhas("Recolha", "Carga", strCarga)
+            If Not lstEncomendas.Contains(oRecolha("Encomenda")) Then Return Cancelado("A encomenda " & oRecolha("Encomenda") & " já tem produtos recolhidos na carga " & strCarga & "!")
+        Next
+        oCarga("Viatura") = UCase(strViatura)
+        oCarga("Data") = Format(dtmData, "yyyy-MM-dd")
+        oCarga("Hora") = Format(dtmHora, "HH:mm")
+        GuardaEncomendas(strCarga, lstEncomendas)
+        Return Sucesso()
+    End Function
+
+    <WebMethod(), SoapDocumentMethod(NS & "/CAR_CRI_VerificaEncomendaRecolha", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>
+    Public Function CAR_CRI_VerificaEncomendaRecolha(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByVal strCarga As String, ByVal strEncomenda As String) As sttResultadoOperacao
+        If Linhas("Recolha", "Carga", strCarga, "Encomenda", strEncomenda).Any() Then Return Cancelado("A encomenda " & strEncomenda & " já tem produtos recolhidos na carga " & strCarga & "!")
+        Return Sucesso()
+    End Function
+
+    ''' <summary>Prints a load's orders and their lines on the summary printer.</summary>
+    <WebMethod(), SoapDocumentMethod(NS & "/CAR_CRI_ImprimirResumoEncomendas", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>
+    Public Function CAR_CRI_ImprimirResumoEncomendas(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByVal strCarga As String, ByVal strNomeImpressoraResumo As String) As sttResultadoOperacao
+        Dim oCarga As DataRow = Linha("Carga", "Numero", strCarga)
+        If oCarga Is Nothing Then Return Cancelado("A carga " & strCarga & " não existe!")
+        Dim oTexto As New Text.StringBuilder(CStr("Resumo da carga " & strCarga & vbLf & "Distribuidor " & oCarga("Distribuidor") & " Viatura " & oCarga("Viatura") & " " & Format(Data(oCarga("Data")), "dd-MM-yyyy") & " " & oCarga("Hora") & vbLf))
+        For Each oEncomenda As DataRow In Linhas("CargaEncomenda", "Carga", strCarga)
+            oTexto.Append("Encomenda " & oEncomenda("Encomenda") & " " & Linha("Encomenda", "Numero", oEncomenda("Encomenda"))("Cliente") & vbLf)
+            For Each oLinha As DataRow In Linhas("LinhaEncomenda", "Numero", oEncomenda("Encomenda"))
+                oTexto.Append("  " & oLinha("Produto") & " " & Descricao(Produto(oLinha("Produto"))) & " " & oLinha("Qtd") & vbLf)
+            Next
+        Next
+        Imprime(strNomeImpressoraResumo, oTexto.ToString().TrimEnd())
+        Return Sucesso()
+    End Function
+
+#End Region
+
 End Class
