@@ -16,11 +16,13 @@ Partial Class frmMenu
     Friend WithEvents btnProdutos As System.Windows.Forms.Button
     Friend WithEvents btnTransferencia As System.Windows.Forms.Button
     Friend WithEvents btnCargaCriar As System.Windows.Forms.Button
+    Friend WithEvents btnCargaRecolher As System.Windows.Forms.Button
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.lblTitulo = New System.Windows.Forms.Label
         Me.btnProdutos = New System.Windows.Forms.Button
         Me.btnTransferencia = New System.Windows.Forms.Button
         Me.btnCargaCriar = New System.Windows.Forms.Button
+        Me.btnCargaRecolher = New System.Windows.Forms.Button
         Me.SuspendLayout()
         '
         'lblTitulo
@@ -57,6 +59,14 @@ Partial Class frmMenu
         Me.btnCargaCriar.TabIndex = 2
         Me.btnCargaCriar.Text = "Criar Carga"
         '
+        'btnCargaRecolher
+        '
+        Me.btnCargaRecolher.Location = New System.Drawing.Point(20, 140)
+        Me.btnCargaRecolher.Name = "btnCargaRecolher"
+        Me.btnCargaRecolher.Size = New System.Drawing.Size(200, 30)
+        Me.btnCargaRecolher.TabIndex = 3
+        Me.btnCargaRecolher.Text = "Recolher Carga"
+        '
         'frmMenu
         '
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(189, Byte), Integer), CType(CType(208, Byte), Integer), CType(CType(248, Byte), Integer))
@@ -64,6 +74,7 @@ Partial Class frmMenu
         Me.Controls.Add(Me.btnProdutos)
         Me.Controls.Add(Me.btnTransferencia)
         Me.Controls.Add(Me.btnCargaCriar)
+        Me.Controls.Add(Me.btnCargaRecolher)
         Me.Controls.Add(Me.lblTitulo)
         Me.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular)
         Me.Name = "frmMenu"

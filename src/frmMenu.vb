@@ -20,4 +20,8 @@ Public Class frmMenu
         AbreEcra(New frmCargaCriar)
     End Sub
 
+    Private Sub btnCargaRecolher_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCargaRecolher.Click
+        AbreEcra(New frmCargaRecolher)
+    End Sub
+
 End Class

@@ -19,6 +19,7 @@ Module mdComum
     Public gstr_CAR_SerieCarga As String = ""
     Public gstr_CAR_SerieEncomenda As String = ""
     Public gint_CAR_NumDias As Integer
+    Public gdbl_CAR_PercentagemPermitida As Double
 
     'Prefixos das etiquetas: GS1-128 com o GTIN do artigo (AI 01) ou do conteúdo (AI 02), EAN-13, e
     'EAN-13 de peso variável (valor com três casas decimais) ou de quantidade variável (duas casas)
@@ -50,6 +51,7 @@ Module mdComum
         gstr_CAR_SerieCarga = oDefinicoes("CAR_SerieCarga")
         gstr_CAR_SerieEncomenda = oDefinicoes("CAR_SerieEncomenda")
         gint_CAR_NumDias = Val(oDefinicoes("CAR_NumDias"))
+        gdbl_CAR_PercentagemPermitida = Val(oDefinicoes("CAR_PercentagemPermitida"))
         Dim strUrl As String = oDefinicoes("UrlServico")
         wsServicoLogisticaDortano = New wsLogisticaDortano.ServLogisticaDortano
         wsServicoLogisticaDortano.Url = strUrl

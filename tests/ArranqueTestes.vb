@@ -14,11 +14,11 @@ Public Class ArranqueTestes
         Dim lstAbertos As New List(Of String)
         For Each oBotao As Button In oMenu.Controls.OfType(Of Button)()
             Dim oJanelas As New Janelas(Sub() oBotao.PerformClick(), Function(oJanela)
-                                                                           lstAbertos.Add(oJanela.Name)
+                                                                           If oJanela.Name <> "" Then lstAbertos.Add(oJanela.Name)
                                                                            Return False
                                                                        End Function)
         Next
-        Assert.Equal({"frmCargaCriar", "frmProdutos", "frmTransferencia"}, lstAbertos.OrderBy(Function(o) o))
+        Assert.Equal({"frmCargaCriar", "frmCargaRecolher", "frmProdutos", "frmTransferencia"}, lstAbertos.OrderBy(Function(o) o))
         oMenu.Close()
     End Sub
 

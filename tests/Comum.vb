@@ -50,11 +50,22 @@ End Class
 ''' <summary>Keys and readings as the handheld's keyboard gives them to a screen.</summary>
 Public Module Teclado
 
-    ''' <summary>A key pressed on a screen: KeyDown, and KeyPress for Enter (KeyPreview is on).</summary>
+    ''' <summary>
+    ''' A key pressed on a screen: KeyDown, and KeyPress for Enter (KeyPreview is on). Outside a
+    ''' Janelas, a message box that the key opens fails the test instead of waiting for a click.
+    ''' </summary>
     Public Sub Prime(ByVal oEcra As Form, ByVal eTecla As Keys)
         Dim eTipo As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
-        GetType(Control).GetMethod("OnKeyDown", eTipo).Invoke(oEcra, {New KeyEventArgs(eTecla)})
-        If eTecla = Keys.Enter Then GetType(Control).GetMethod("OnKeyPress", eTipo).Invoke(oEcra, {New KeyPressEventArgs(ChrW(13))})
+        Dim oTecla As Action = Sub()
+                                   GetType(Control).GetMethod("OnKeyDown", eTipo).Invoke(oEcra, {New KeyEventArgs(eTecla)})
+                                   If eTecla = Keys.Enter Then GetType(Control).GetMethod("OnKeyPress", eTipo).Invoke(oEcra, {New KeyPressEventArgs(ChrW(13))})
+                               End Sub
+        If Janelas.Activas > 0 Then
+            oTecla()
+        Else
+            Dim oJanelas As New Janelas(oTecla)
+            If oJanelas.Mensagens.Count > 0 Then Throw New InvalidOperationException("Mensagem inesperada: " & String.Join(" | ", oJanelas.Mensagens))
+        End If
     End Sub
 
     ''' <summary>A reading typed or scanned into the screen's reading field, then a key (Enter if none).</summary>
@@ -102,6 +113,7 @@ End Class
 ''' </summary>
 Public Class Janelas
     Public ReadOnly Mensagens As New List(Of String)
+    Public Shared Activas As Integer
     Private ReadOnly oTratador As Func(Of Form, Boolean)
     Private ReadOnly oVistas As New HashSet(Of Form)
 
@@ -115,22 +127,29 @@ Public Class Janelas
         Using oRelogio As New Timer With {.Interval = 50}
             AddHandler oRelogio.Tick, AddressOf Verifica
             oRelogio.Start()
-            oAccao()
+            Activas += 1
+            Try
+                oAccao()
+            Finally
+                Activas -= 1
+            End Try
         End Using
     End Sub
 
     Private Sub Verifica(ByVal sender As Object, ByVal e As EventArgs)
-        For Each oJanela As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If oJanela.Visible AndAlso oVistas.Add(oJanela) Then
-                If oJanela.GetType().Name = "MessageBoxForm" Then
-                    Mensagens.Add(CStr(oJanela.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(oJanela)))
-                End If
-                If oTratador IsNot Nothing AndAlso oTratador(oJanela) Then
-                ElseIf oJanela.GetType().Name = "MessageBoxForm" Then
-                    oJanela.DialogResult = DialogResult.Yes
-                Else
-                    oJanela.Close()
-                End If
+        Dim lstNovas As List(Of Form) = Application.OpenForms.Cast(Of Form).Where(Function(o) o.Visible AndAlso Not oVistas.Contains(o)).ToList()
+        ' Message boxes first: a window that opened one in its Load is handled once the box is gone.
+        If lstNovas.Any(Function(o) o.GetType().Name = "MessageBoxForm") Then lstNovas = lstNovas.Where(Function(o) o.GetType().Name = "MessageBoxForm").ToList()
+        For Each oJanela As Form In lstNovas
+            oVistas.Add(oJanela)
+            If oJanela.GetType().Name = "MessageBoxForm" Then
+                Mensagens.Add(CStr(oJanela.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(oJanela)))
+            End If
+            If oTratador IsNot Nothing AndAlso oTratador(oJanela) Then
+            ElseIf oJanela.GetType().Name = "MessageBoxForm" Then
+                oJanela.DialogResult = DialogResult.Yes
+            Else
+                oJanela.Close()
             End If
         Next
     End Sub

@@ -393,7 +393,7 @@ Public Class ServLogisticaDortano
     End Function
 
     Private Shared Function EncomendasDe(ByVal dsEncomendas As DataSet) As List(Of String)
-        Return dsEncomendas.Tables(0).Rows.Cast(Of DataRow).Select(Function(o) o("Encomenda").ToString()).ToList()
+        Return dsEncomendas.Tables(0).Rows.Cast(Of DataRow).Select(Function(o) CStr(o("Encomenda"))).ToList()
     End Function
 
     ''' <summary>What is missing or unknown among a load's vehicle, date, hour and orders.</summary>
@@ -432,7 +432,7 @@ Public Class ServLogisticaDortano
         strDataCarga = Format(Data(oCarga("Data")), "dd-MM-yyyy")
         strHoraCarga = oCarga("Hora")
         strIdTransaccao = oCarga("IdTransaccao")
-        Dim lstEncomendas As List(Of String) = Linhas("CargaEncomenda", "Carga", strCarga).Select(Function(o) o("Encomenda").ToString()).ToList()
+        Dim lstEncomendas As List(Of String) = Linhas("CargaEncomenda", "Carga", strCarga).Select(Function(o) CStr(o("Encomenda"))).ToList()
         Dim dtEncomendas As DataTable = NovaTabela("Encomendas", "Encomenda")
         lstEncomendas.ForEach(Sub(e) dtEncomendas.Rows.Add(e))
         dsEncomendas = dtEncomendas.DataSet
@@ -545,6 +545,209 @@ Public Class ServLogisticaDortano
             Next
         Next
         Imprime(strNomeImpressoraResumo, oTexto.ToString().TrimEnd())
+        Return Sucesso()
+    End Function
+
+#End Region
+
+#Region "Recolher carga"
+
+    ''' <summary>An open load of the data, or why it can't be picked (in oRecusa).</summary>
+    Private Shared Function CargaAberta(ByVal strCarga As String, ByRef oRecusa As sttResultadoOperacao) As DataRow
+        Dim oCarga As DataRow = Linha("Carga", "Numero", strCarga)
+        If oCarga Is Nothing Then
+            oRecusa = Cancelado("A carga " & strCarga & " não existe!")
+        ElseIf oCarga("Estado") <> "A" Then
+            oRecusa = Cancelado("A carga " & strCarga & " está finalizada!")
+            oCarga = Nothing
+        End If
+        Return oCarga
+    End Function
+
+    Private Shared Function EncomendasDaCarga(ByVal strCarga As String) As List(Of String)
+        Return Linhas("CargaEncomenda", "Carga", strCarga).Select(Function(o) CStr(o("Encomenda"))).ToList()
+    End Function
+
+    <WebMethod(), SoapDocumentMethod(NS & "/CAR_REC_PesquisaCargasEmCurso", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>
+    Public Function CAR_REC_PesquisaCargasEmCurso(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByRef strCargasEmCurso As String, ByVal strSerie As String) As sttResultadoOperacao
+        Dim lstCargas As List(Of String) = Linhas("Carga", "Serie", strSerie, "Estado", "A").Select(Function(o) CStr(o("Numero") & " (" & o("Distribuidor") & " " & Format(Data(o("Data")), "dd-MM-yyyy") & ")")).ToList()
+        strCargasEmCurso = If(lstCargas.Count = 0, "", "Cargas em curso:" & vbCrLf & String.Join(vbCrLf, lstCargas))
+        Return Sucesso()
+    End Function
+
+    ''' <summary>A load with its distributor, vehicle, state, and the distributor's default warehouse and location.</summary>
+    <WebMethod(), SoapDocumentMethod(NS & "/CAR_REC_ValidaCarga", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>
+    Public Function CAR_REC_ValidaCarga(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByVal strSerie As String, ByRef strCarga As String, ByRef strEstado As String, ByRef strDescEstado As String, ByRef strDistribuidor As String, ByRef strDescDistribuidor As String, ByRef strViatura As String, ByRef strDescViatura As String, ByRef strIdTransaccao As String, ByRef strArmazemPorDefeito As String, ByRef strDescricaoArmazem As String, ByRef blnValidaLocal As Boolean, ByRef strLocalPorDefeito As String, ByRef strDescricaoLocal As String) As sttResultadoOperacao
+        Dim oCarga As DataRow = Linha("Carga", "Serie", strSerie, "Numero", strCarga)
+        If oCarga Is Nothing Then Return Cancelado("A carga " & strCarga & " não existe na série " & strSerie & "!")
+        strEstado = oCarga("Estado")
+        strDescEstado = If(strEstado = "A", "Aberta", "Finalizada")
+        Dim oDistribuidor As DataRow = Linha("Distribuidor", "Codigo", oCarga("Distribuidor"))
+        strDistribuidor = oDistribuidor("Codigo")
+        strDescDistribuidor = oDistribuidor("Descricao")
+        strViatura = oCarga("Viatura")
+        strDescViatura = Linha("Viatura", "Matricula", strViatura)("Descricao")
+        strIdTransaccao = oCarga("IdTransaccao")
+        Dim oArmazem As DataRow = Linha("Armazem", "Codigo", oDistribuidor("ArmazemPorDefeito"))
+        Dim oLocal As DataRow = Linha("Local", "Armazem", oDistribuidor("ArmazemPorDefeito"), "Codigo", oDistribuidor("LocalPorDefeito"))
+        strArmazemPorDefeito = If(oArmazem Is Nothing, "", oArmazem("Codigo"))
+        strDescricaoArmazem = If(oArmazem Is Nothing, "", oArmazem("Descricao"))
+        blnValidaLocal = oArmazem Is Nothing OrElse oArmazem("ValidaLocal") = "S"
+        strLocalPorDefeito = If(oLocal Is Nothing, "", oLocal("Codigo"))
+        strDescricaoLocal = If(oLocal Is Nothing, "", oLocal("Descricao"))
+        Return Sucesso()
+    End Function
+
+    <WebMethod(), SoapDocumentMethod(NS & "/CAR_REC_ValidaEncomenda", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>
+    Public Function CAR_REC_ValidaEncomenda(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByVal strCarga As String, ByVal strSerieEncomenda As String, ByRef strEncomenda As String) As sttResultadoOperacao
+        If Linha("Encomenda", "Serie", strSerieEncomenda, "Numero", strEncomenda) Is Nothing Then Return Cancelado("A encomenda " & strEncomenda & " não existe na série " & strSerieEncomenda & "!")
+        If Not EncomendasDaCarga(strCarga).Contains(strEncomenda) Then Return Cancelado("A encomenda " & strEncomenda & " não está na carga " & strCarga & "!")
+        Return Sucesso()
+    End Function
+
+    <WebMethod(), SoapDocumentMethod(NS & "/CAR_REC_ValidaArmazem", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>
+    Public Function CAR_REC_ValidaArmazem(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByRef strArmazem As String, ByRef strDescricao As String, ByRef blnValidaLocal As Boolean) As sttResultadoOperacao
+        Return ValidaArmazem(strUtilizador, strPalavraChave, strArmazem, strDescricao, blnValidaLocal)
+    End Function
+
+    <WebMethod(), SoapDocumentMethod(NS & "/CAR_REC_ValidaLocal", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>
+    Public Function CAR_REC_ValidaLocal(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByVal strArmazem As String, ByRef strLocal As String, ByRef strDescricao As String) As sttResultadoOperacao
+        Return ValidaLocal(strUtilizador, strPalavraChave, strLocal, strArmazem, strDescricao)
+    End Function
+
+    <WebMethod(), SoapDocumentMethod(NS & "/CAR_REC_ValidaProduto", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>
+    Public Function CAR_REC_ValidaProduto(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByVal strCarga As String, ByVal strProduto As String, ByVal strEncomenda As String, ByVal dQtdRecolher As Decimal) As sttResultadoOperacao
+        If Linha("LinhaEncomenda", "Numero", strEncomenda, "Produto", strProduto) Is Nothing Then Return Cancelado("O produto " & strProduto & " não faz parte da encomenda " & strEncomenda & "!")
+        Return Sucesso()
+    End Function
+
+    <WebMethod(), SoapDocumentMethod(NS & "/CAR_REC_ValidaLote", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>
+    Public Function CAR_REC_ValidaLote(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByVal strProduto As String, ByRef strLote As String, ByVal strArmazem As String, ByVal strLocal As String, ByVal blnValidadeNaoUltrapassada As Boolean) As sttResultadoOperacao
+        Dim oLote As DataRow = Linha("Lote", "Produto", strProduto, "Lote", strLote)
+        If oLote Is Nothing Then Return Cancelado("O lote " & strLote & " não existe para o produto " & strProduto & "!")
+        If blnValidadeNaoUltrapassada AndAlso Data(oLote("DataValidade")) < Date.Today Then Return Cancelado("O lote " & strLote & " está fora de validade!")
+        strLote = oLote("Lote")
+        Return Sucesso()
+    End Function
+
+    <WebMethod(), SoapDocumentMethod(NS & "/CAR_REC_ValidaCaixaM", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>
+    Public Function CAR_REC_ValidaCaixaM(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByVal strProduto As String, ByRef strCaixaM As String, ByRef strDescricao As String, ByRef dblQtd As Double, ByRef strCodBarras As String) As sttResultadoOperacao
+        Return ValidaCaixaM(strUtilizador, strPalavraChave, strProduto, strCaixaM, strDescricao, dblQtd, strCodBarras)
+    End Function
+
+    ''' <summary>
+    ''' Registers a picked line in an open load: the product must be in the order, the stock there,
+    ''' and all that is picked of it no more than ordered plus the allowed percentage. The stock
+    ''' leaves the warehouse.
+    ''' </summary>
+    <WebMethod(), SoapDocumentMethod(NS & "/CAR_REC_RegistarRecolha", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>
+    Public Function CAR_REC_RegistarRecolha(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByVal strDocumento As String, ByVal strProduto As String, ByVal strArmazem As String, ByVal strLocal As String, ByVal strLote As String, ByVal dblQtd As Double, ByVal dblVolumes As Double, ByVal strCaixaM As String, ByVal dblQtdCaixaM As Double, ByVal strSerie As String, ByVal strDistribuidor As String, ByVal strMatricula As String, ByVal intNumDias As Integer, ByVal dblPercentagemPermitida As Double, ByVal intPesoVariavel As Integer, ByVal strEncomenda As String, ByVal strRequisicao As String) As sttResultadoOperacao
+        Dim oRecusa As sttResultadoOperacao = Nothing
+        If CargaAberta(strDocumento, oRecusa) Is Nothing Then Return oRecusa
+        If dblQtd <= 0 Then Return FaltaDados("Falta a quantidade recolhida!", "Qtd")
+        Dim oLinhaEncomenda As DataRow = Linha("LinhaEncomenda", "Numero", strEncomenda, "Produto", strProduto)
+        If oLinhaEncomenda Is Nothing Then Return Cancelado("O produto " & strProduto & " não faz parte da encomenda " & strEncomenda & "!")
+        If Stock(strArmazem, strLocal, strProduto, strLote) < dblQtd Then Return Cancelado("Stock insuficiente do produto " & strProduto & " lote " & strLote & " em " & Trim(strArmazem & " " & strLocal) & "!")
+        Dim dblRecolhida As Double = Linhas("Recolha", "Carga", strDocumento, "Encomenda", strEncomenda, "Produto", strProduto).Sum(Function(o) Val(o("Qtd")))
+        If dblRecolhida + dblQtd > Val(oLinhaEncomenda("Qtd")) * (1 + dblPercentagemPermitida / 100) Then Return Cancelado("A quantidade recolhida do produto " & strProduto & " excede a encomendada (" & oLinhaEncomenda("Qtd") & ") em mais de " & dblPercentagemPermitida & "%!")
+        NovaLinha("Recolha", "Carga", strDocumento, "Linha", ProximaLinha(Linhas("Recolha", "Carga", strDocumento)), "Encomenda", strEncomenda, "Requisicao", strRequisicao, "Produto", strProduto, "Armazem", strArmazem, "Local", strLocal, "Lote", strLote, "Volumes", Numero(dblVolumes), "CaixaM", strCaixaM, "Qtd", Numero(dblQtd))
+        MoveStock(strArmazem, strLocal, strProduto, strLote, -dblQtd)
+        Return Sucesso()
+    End Function
+
+    <WebMethod(), SoapDocumentMethod(NS & "/CAR_REC_RemoverLinha", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>
+    Public Function CAR_REC_RemoverLinha(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByVal strCarga As String, ByVal intLinha As Integer) As sttResultadoOperacao
+        Dim oRecusa As sttResultadoOperacao = Nothing
+        If CargaAberta(strCarga, oRecusa) Is Nothing Then Return oRecusa
+        Dim oRecolha As DataRow = Linha("Recolha", "Carga", strCarga, "Linha", CStr(intLinha))
+        If oRecolha Is Nothing Then Return Cancelado("A linha " & intLinha & " da carga " & strCarga & " não existe!")
+        MoveStock(oRecolha("Armazem"), oRecolha("Local"), oRecolha("Produto"), oRecolha("Lote"), Val(oRecolha("Qtd")))
+        oRecolha.Table.Rows.Remove(oRecolha)
+        Return Sucesso()
+    End Function
+
+    ''' <summary>A load's picked lines; its products with the ordered and picked quantities; its orders' lines (of strEncomenda alone, where given).</summary>
+    <WebMethod(), SoapDocumentMethod(NS & "/CAR_REC_RefrescaCarga", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>
+    Public Function CAR_REC_RefrescaCarga(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByVal strCarga As String, ByVal strEncomenda As String, ByRef dsResumo As DataSet, ByRef dsEncomendas As DataSet, ByRef dsProdutosCarga As DataSet) As sttResultadoOperacao
+        If Linha("Carga", "Numero", strCarga) Is Nothing Then Return Cancelado("A carga " & strCarga & " não existe!")
+        Dim dtProdutos As DataTable = NovaTabela("ProdutosCarga", "Linha", "Encomenda", "Requisicao", "Produto", "Descricao", "Lote", "Volumes", "CaixaM", "Qtd", "Armazem", "Local")
+        For Each o As DataRow In Linhas("Recolha", "Carga", strCarga)
+            dtProdutos.Rows.Add(o("Linha"), o("Encomenda"), o("Requisicao"), o("Produto"), Descricao(Produto(o("Produto"))), o("Lote"), o("Volumes"), o("CaixaM"), o("Qtd"), o("Armazem"), o("Local"))
+        Next
+        Dim lstEncomendas As List(Of String) = EncomendasDaCarga(strCarga)
+        Dim dtResumo As DataTable = NovaTabela("ResumoCarga", "Produto", "Descricao", "QtdEncomendada", "QtdRecolhida")
+        For Each oGrupo In LinhasEncomendas(strCarga, lstEncomendas).Tables(0).Rows.Cast(Of DataRow).GroupBy(Function(o) o("Produto").ToString())
+            dtResumo.Rows.Add(oGrupo.Key, oGrupo.First()("Descricao"), Numero(oGrupo.Sum(Function(o) Val(o("Qtd")))), Numero(oGrupo.Sum(Function(o) Val(o("QtdRecolhida")))))
+        Next
+        dsEncomendas = LinhasEncomendas(strCarga, If(strEncomenda = "", lstEncomendas, New List(Of String) From {strEncomenda}))
+        dsResumo = dtResumo.DataSet
+        dsProdutosCarga = dtProdutos.DataSet
+        Return Sucesso()
+    End Function
+
+    ''' <summary>The lines of a load's orders whose picked quantity differs from the ordered one.</summary>
+    <WebMethod(), SoapDocumentMethod(NS & "/CAR_REC_ValidaEncomendasDirefencaRecolha", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>
+    Public Function CAR_REC_ValidaEncomendasDirefencaRecolha(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByVal strCarga As String, ByRef dtResult As DataTable) As sttResultadoOperacao
+        If Linha("Carga", "Numero", strCarga) Is Nothing Then Return Cancelado("A carga " & strCarga & " não existe!")
+        dtResult = NovaTabela("Diferencas", "Encomenda", "Produto", "Qtd", "QtdRecolhida")
+        For Each o As DataRow In LinhasEncomendas(strCarga, EncomendasDaCarga(strCarga)).Tables(0).Rows
+            If Val(o("Qtd")) <> Val(o("QtdRecolhida")) Then dtResult.Rows.Add(o("Encomenda"), o("Produto"), o("Qtd"), o("QtdRecolhida"))
+        Next
+        Return Sucesso()
+    End Function
+
+    <WebMethod(), SoapDocumentMethod(NS & "/CAR_REC_FinalizarCarga", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>
+    Public Function CAR_REC_FinalizarCarga(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByVal strCarga As String) As sttResultadoOperacao
+        Dim oRecusa As sttResultadoOperacao = Nothing
+        Dim oCarga As DataRow = CargaAberta(strCarga, oRecusa)
+        If oCarga Is Nothing Then Return oRecusa
+        oCarga("Estado") = "F"
+        Return Sucesso()
+    End Function
+
+    <WebMethod(), SoapDocumentMethod(NS & "/CAR_REC_ReabrirCarga", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>
+    Public Function CAR_REC_ReabrirCarga(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByVal strCarga As String) As sttResultadoOperacao
+        Dim oCarga As DataRow = Linha("Carga", "Numero", strCarga)
+        If oCarga Is Nothing Then Return Cancelado("A carga " & strCarga & " não existe!")
+        If oCarga("Estado") = "A" Then Return Cancelado("A carga " & strCarga & " já está aberta!")
+        oCarga("Estado") = "A"
+        Return Sucesso()
+    End Function
+
+    ''' <summary>Prints a test invoice of a load: its picked lines, on the invoice printer's file.</summary>
+    <WebMethod(), SoapDocumentMethod(NS & "/CAR_REC_ImpressaoFaturaTeste", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>
+    Public Function CAR_REC_ImpressaoFaturaTeste(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByVal strFatura As String, ByVal IdTransaccaoAnterior As String) As sttResultadoOperacao
+        Dim oCarga As DataRow = Linha("Carga", "Numero", strFatura)
+        If oCarga Is Nothing Then Return Cancelado("A carga " & strFatura & " não existe!")
+        Imprime("FaturaTeste", "Fatura de teste da carga " & strFatura & " (" & IdTransaccaoAnterior & ")" & vbLf & "Distribuidor " & oCarga("Distribuidor") & vbLf &
+                String.Join(vbLf, Linhas("Recolha", "Carga", strFatura).Select(Function(o) o("Encomenda") & " " & o("Produto") & " " & Descricao(Produto(o("Produto"))) & " " & o("Lote") & " " & o("Qtd"))))
+        Return Sucesso()
+    End Function
+
+    'Passos do ecrã de recolha (intAccao do cliente), que chegam como iAtalho
+    Private Const CAR_REC_PASSO_CARGA As Integer = 1, CAR_REC_PASSO_ENCOMENDA As Integer = 2, CAR_REC_PASSO_ARMAZEM As Integer = 4, CAR_REC_PASSO_LOCAL As Integer = 5, CAR_REC_PASSO_PRODUTO As Integer = 6, CAR_REC_PASSO_LOTE As Integer = 7, CAR_REC_PASSO_CAIXAM As Integer = 9
+
+    <WebMethod(), SoapDocumentMethod(NS & "/CAR_REC_ObtemDadosSeleccao", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>
+    Public Function CAR_REC_ObtemDadosSeleccao(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByVal iAtalho As Integer, ByVal strCarga As String, ByVal strProduto As String, ByVal strArmazem As String, ByVal strLocal As String, ByVal strEncomenda As String, ByVal strFiltro As String, ByVal blnSoAbertas As Boolean, ByVal blnValidadeNaoUltrapassada As Boolean, ByVal blnComExistencia As Boolean, ByVal intNumDias As Integer, ByVal strSerie As String, ByRef dsSel As DataSet) As sttResultadoOperacao
+        Select Case iAtalho
+            Case CAR_REC_PASSO_CARGA
+                dsSel = Seleccao(strFiltro, {"Carga", "Distribuidor", "Data", "Estado"}, From o In Linhas("Carga", "Serie", strSerie) Where Not blnSoAbertas OrElse o("Estado") = "A"
+                                                                                         Select New Object() {o("Numero"), o("Distribuidor"), o("Data"), o("Estado")})
+            Case CAR_REC_PASSO_ENCOMENDA
+                dsSel = Seleccao(strFiltro, {"Encomenda", "Cliente"}, EncomendasDaCarga(strCarga).Select(Function(e) New Object() {e, Linha("Encomenda", "Numero", e)("Cliente")}))
+            Case CAR_REC_PASSO_ARMAZEM
+                dsSel = SeleccaoArmazens(strFiltro)
+            Case CAR_REC_PASSO_LOCAL
+                dsSel = SeleccaoLocais(strArmazem, strFiltro)
+            Case CAR_REC_PASSO_PRODUTO
+                dsSel = Seleccao(strFiltro, {"Produto", "Descricao", "Qtd", "QtdRecolhida"}, LinhasEncomendas(strCarga, {strEncomenda}).Tables(0).Rows.Cast(Of DataRow).Select(Function(o) New Object() {o("Produto"), o("Descricao"), o("Qtd"), o("QtdRecolhida")}))
+            Case CAR_REC_PASSO_LOTE
+                dsSel = SeleccaoLotes(strProduto, strArmazem, strLocal, strFiltro, blnValidadeNaoUltrapassada, blnComExistencia)
+            Case CAR_REC_PASSO_CAIXAM
+                dsSel = SeleccaoCaixas(strProduto, strFiltro)
+            Case Else
+                Return Cancelado("Este passo não tem lista!")
+        End Select
         Return Sucesso()
     End Function
 
