@@ -17,12 +17,14 @@ Partial Class frmMenu
     Friend WithEvents btnTransferencia As System.Windows.Forms.Button
     Friend WithEvents btnCargaCriar As System.Windows.Forms.Button
     Friend WithEvents btnCargaRecolher As System.Windows.Forms.Button
+    Friend WithEvents btnPalete As System.Windows.Forms.Button
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.lblTitulo = New System.Windows.Forms.Label
         Me.btnProdutos = New System.Windows.Forms.Button
         Me.btnTransferencia = New System.Windows.Forms.Button
         Me.btnCargaCriar = New System.Windows.Forms.Button
         Me.btnCargaRecolher = New System.Windows.Forms.Button
+        Me.btnPalete = New System.Windows.Forms.Button
         Me.SuspendLayout()
         '
         'lblTitulo
@@ -67,6 +69,14 @@ Partial Class frmMenu
         Me.btnCargaRecolher.TabIndex = 3
         Me.btnCargaRecolher.Text = "Recolher Carga"
         '
+        'btnPalete
+        '
+        Me.btnPalete.Location = New System.Drawing.Point(20, 175)
+        Me.btnPalete.Name = "btnPalete"
+        Me.btnPalete.Size = New System.Drawing.Size(200, 30)
+        Me.btnPalete.TabIndex = 4
+        Me.btnPalete.Text = "Desmanchar Paletes"
+        '
         'frmMenu
         '
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(189, Byte), Integer), CType(CType(208, Byte), Integer), CType(CType(248, Byte), Integer))
@@ -75,6 +85,7 @@ Partial Class frmMenu
         Me.Controls.Add(Me.btnTransferencia)
         Me.Controls.Add(Me.btnCargaCriar)
         Me.Controls.Add(Me.btnCargaRecolher)
+        Me.Controls.Add(Me.btnPalete)
         Me.Controls.Add(Me.lblTitulo)
         Me.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular)
         Me.Name = "frmMenu"

@@ -24,4 +24,8 @@ Public Class frmMenu
         AbreEcra(New frmCargaRecolher)
     End Sub
 
+    Private Sub btnPalete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPalete.Click
+        AbreEcra(New frmPalete)
+    End Sub
+
 End Class

@@ -21,7 +21,6 @@ Partial Class frmSel
         '
         Me.GrelhaSeleccao.Dock = System.Windows.Forms.DockStyle.Fill
         Me.GrelhaSeleccao.Name = "GrelhaSeleccao"
-        Me.GrelhaSeleccao.ReadOnly = True
         Me.GrelhaSeleccao.TabIndex = 0
         '
         'frmSel

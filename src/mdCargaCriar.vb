@@ -285,7 +285,7 @@ Module mdCargaCriar
         oCarga.txtLeitura.SelectAll()
     End Sub
 
-    ''' <summary>Clears every field and both grids: a new load, from its distributor.</summary>
+    ''' <summary>Clears every field and empties both grids: a new load, from its distributor.</summary>
     Public Sub CAR_CRI_LimpaCampos(ByVal oCarga As frmCargaCriar)
         oCarga.txtCarga.Text = ""
         oCarga.txtDistribuidor.Text = ""
@@ -302,7 +302,8 @@ Module mdCargaCriar
         oCarga.dsEncomendas.Tables.Add("Encomendas").Columns.Add("Encomenda")
         oCarga.dsLinhasEncomendas = Nothing
         oCarga.GrelhaEncomendas.DataSource = oCarga.dsEncomendas.Tables(0)
-        oCarga.GrelhaLinhasEncomendas.DataSource = Nothing
+        ' An empty table, not Nothing: Mono's DataGrid fails when the focus leaves it unbound.
+        oCarga.GrelhaLinhasEncomendas.DataSource = New DataTable
         oCarga.calData.Visible = False
 
         oCarga.txtLeitura.Text = ""

@@ -371,7 +371,7 @@ Module mdCargaRecolher
         oRecolha.txtLeitura.SelectAll()
     End Sub
 
-    ''' <summary>Clears every field and the grids: the screen asks for a load.</summary>
+    ''' <summary>Clears every field and empties the grids: the screen asks for a load.</summary>
     Public Sub CAR_REC_LimpaCampos(ByVal oRecolha As frmCargaRecolher)
         For Each oCampo As TextBox In {oRecolha.txtCarga, oRecolha.txtDistribuidor, oRecolha.txtViatura, oRecolha.txtEncomenda, oRecolha.txtRequisicao, oRecolha.txtArmazem, oRecolha.txtLocal, oRecolha.txtProduto, oRecolha.txtLote, oRecolha.txtVolumes, oRecolha.txtCaixaM, oRecolha.txtQtd, oRecolha.txtLeitura}
             oCampo.Text = ""
@@ -383,9 +383,10 @@ Module mdCargaRecolher
         oRecolha.blnTemCaixasM = False
         oRecolha.blnTemVariasCaixasM = False
         oRecolha.blnTemLote = True
-        oRecolha.GrelhaProdutos.DataSource = Nothing
-        oRecolha.GrelhaResumo.DataSource = Nothing
-        oRecolha.GrelhaEncomendas.DataSource = Nothing
+        ' Empty tables, not Nothing: Mono's DataGrid fails when the focus leaves it unbound.
+        oRecolha.GrelhaProdutos.DataSource = New DataTable
+        oRecolha.GrelhaResumo.DataSource = New DataTable
+        oRecolha.GrelhaEncomendas.DataSource = New DataTable
 
         oRecolha.lblLeitura.Text = "Carga"
         oRecolha.intAccao = CAR_REC_ACCAO_CARGA

@@ -20,6 +20,7 @@ Module mdComum
     Public gstr_CAR_SerieEncomenda As String = ""
     Public gint_CAR_NumDias As Integer
     Public gdbl_CAR_PercentagemPermitida As Double
+    Public gstr_PAL_SeriePalete As String = ""
 
     'Prefixos das etiquetas: GS1-128 com o GTIN do artigo (AI 01) ou do conteúdo (AI 02), EAN-13, e
     'EAN-13 de peso variável (valor com três casas decimais) ou de quantidade variável (duas casas)
@@ -52,6 +53,7 @@ Module mdComum
         gstr_CAR_SerieEncomenda = oDefinicoes("CAR_SerieEncomenda")
         gint_CAR_NumDias = Val(oDefinicoes("CAR_NumDias"))
         gdbl_CAR_PercentagemPermitida = Val(oDefinicoes("CAR_PercentagemPermitida"))
+        gstr_PAL_SeriePalete = oDefinicoes("PAL_SeriePalete")
         Dim strUrl As String = oDefinicoes("UrlServico")
         wsServicoLogisticaDortano = New wsLogisticaDortano.ServLogisticaDortano
         wsServicoLogisticaDortano.Url = strUrl

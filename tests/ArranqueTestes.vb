@@ -18,7 +18,7 @@ Public Class ArranqueTestes
                                                                            Return False
                                                                        End Function)
         Next
-        Assert.Equal({"frmCargaCriar", "frmCargaRecolher", "frmProdutos", "frmTransferencia"}, lstAbertos.OrderBy(Function(o) o))
+        Assert.Equal({"frmCargaCriar", "frmCargaRecolher", "frmPalete", "frmProdutos", "frmTransferencia"}, lstAbertos.OrderBy(Function(o) o))
         oMenu.Close()
     End Sub
 

@@ -31,9 +31,11 @@ Public Class ProdutosTestes
         Assert.Equal("10002 - Bacalhau Posta Congelado", oProdutos.lblMensagem.Text)
         Assert.Empty(oJanelas.Mensagens)
 
-        ' Closing the list without a pick clears the reading and keeps the grid.
+        ' Closing the list without a pick clears the reading and keeps the grid; an empty list too.
         oJanelas = New Janelas(Sub() Le(oProdutos, "PES", Keys.F1))
         Assert.Equal("", oProdutos.txtLeitura.Text)
+        oJanelas = New Janelas(Sub() Le(oProdutos, "ZZZ", Keys.F1))
+        Assert.Empty(oJanelas.Mensagens)
         Assert.NotNull(oProdutos.GrelhaProdutos.DataSource)
         oProdutos.Close()
     End Sub

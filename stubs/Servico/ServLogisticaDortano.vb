@@ -753,4 +753,138 @@ Public Class ServLogisticaDortano
 
 #End Region
 
+#Region "Desmanchar paletes"
+
+    ''' <summary>An open pallet document, or why its lines can't change (in oRecusa).</summary>
+    Private Shared Function PaleteAberta(ByVal strDocumento As String, ByRef oRecusa As sttResultadoOperacao) As DataRow
+        Dim oPalete As DataRow = Linha("Palete", "Numero", strDocumento)
+        If oPalete Is Nothing Then
+            oRecusa = Cancelado("O documento " & strDocumento & " não existe!")
+        ElseIf oPalete("Estado") <> "A" Then
+            oRecusa = Cancelado("O documento " & strDocumento & " está finalizado!")
+            oPalete = Nothing
+        End If
+        Return oPalete
+    End Function
+
+    <WebMethod(), SoapDocumentMethod(NS & "/PAL_PesquisaPaletesEmCurso", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Bare)>
+    Public Function PAL_PesquisaPaletesEmCurso(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByRef strPaletesEmCurso As String) As sttResultadoOperacao
+        Dim lstPaletes As List(Of String) = Linhas("Palete", "Estado", "A").Select(Function(o) CStr(o("Numero") & " (" & Format(Data(o("Data")), "dd-MM-yyyy") & ")")).ToList()
+        strPaletesEmCurso = If(lstPaletes.Count = 0, "", "Paletes em curso:" & vbCrLf & String.Join(vbCrLf, lstPaletes))
+        Return Sucesso()
+    End Function
+
+    ''' <summary>
+    ''' A pallet document with its lines and their sums by product and lot, and its last line's
+    ''' product and lot; an empty number opens a new document of the series on dtmData.
+    ''' </summary>
+    <WebMethod(), SoapDocumentMethod(NS & "/PAL_ValidaPalete", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Bare)>
+    Public Function PAL_ValidaPalete(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByRef strSerie As String, ByRef strDocumento As String, ByRef strEstado As String, ByRef strDescEstado As String, ByRef dtmData As Date, ByRef strProduto As String, ByRef strDescProduto As String, ByRef strLote As String, ByRef dtmDataProducao As Date, ByRef dtmDataValidade As Date, ByRef dsProdutosPalete As DataSet, ByRef dsResumoPalete As DataSet) As sttResultadoOperacao
+        If strDocumento = "" Then
+            If dtmData = Date.MinValue Then Return FaltaDados("Falta a data do documento!", "Data")
+            strDocumento = ProximoNumero("Palete", strSerie)
+            NovaLinha("Palete", "Serie", strSerie, "Numero", strDocumento, "Data", Format(dtmData, "yyyy-MM-dd"), "Estado", "A")
+        End If
+        Dim oPalete As DataRow = Linha("Palete", "Serie", strSerie, "Numero", strDocumento)
+        If oPalete Is Nothing Then Return Cancelado("O documento " & strDocumento & " não existe na série " & strSerie & "!")
+        strEstado = oPalete("Estado")
+        strDescEstado = If(strEstado = "A", "Aberto", "Finalizado")
+        dtmData = Data(oPalete("Data"))
+        Dim dtProdutos As DataTable = NovaTabela("ProdutosPalete", "Linha", "Produto", "Descricao", "Lote", "Volumes", "CaixaM", "Qtd", "UnidStk")
+        For Each o As DataRow In Linhas("PaleteLinha", "Numero", strDocumento)
+            Dim oProduto As DataRow = Produto(o("Produto"))
+            dtProdutos.Rows.Add(o("Linha"), o("Produto"), Descricao(oProduto), o("Lote"), o("Volumes"), o("CaixaM"), o("Qtd"), oProduto("UnidStk"))
+        Next
+        Dim dtResumo As DataTable = NovaTabela("ResumoPalete", "Produto", "Descricao", "Lote", "Volumes", "Qtd", "UnidStk")
+        For Each oGrupo In dtProdutos.Rows.Cast(Of DataRow).GroupBy(Function(o) o("Produto") & "|" & o("Lote"))
+            Dim o As DataRow = oGrupo.First()
+            dtResumo.Rows.Add(o("Produto"), o("Descricao"), o("Lote"), Numero(oGrupo.Sum(Function(x) Val(x("Volumes")))), Numero(oGrupo.Sum(Function(x) Val(x("Qtd")))), o("UnidStk"))
+        Next
+        Dim oUltima As DataRow = dtProdutos.Rows.Cast(Of DataRow).LastOrDefault()
+        If oUltima IsNot Nothing Then
+            strProduto = oUltima("Produto")
+            strDescProduto = oUltima("Descricao")
+            strLote = oUltima("Lote")
+            Dim oLote As DataRow = Linha("Lote", "Produto", strProduto, "Lote", strLote)
+            If oLote IsNot Nothing Then
+                dtmDataProducao = Data(oLote("DataProducao"))
+                dtmDataValidade = Data(oLote("DataValidade"))
+            End If
+        End If
+        dsProdutosPalete = dtProdutos.DataSet
+        dsResumoPalete = dtResumo.DataSet
+        Return Sucesso()
+    End Function
+
+    ''' <summary>Adds a line to an open pallet document (a new one of the series where none is given); its number comes back in ValorRetorno.</summary>
+    <WebMethod(), SoapDocumentMethod(NS & "/PAL_CriarAlterarPalete", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>
+    Public Function PAL_CriarAlterarPalete(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByVal strDocumento As String, ByVal strProduto As String, ByVal strLote As String, ByVal dbVolumes As Double, ByVal strCaixaM As String, ByVal dbQtd As Double, ByVal strSerie As String) As sttResultadoOperacao
+        Dim oRecusa As sttResultadoOperacao = Nothing
+        If dbQtd <= 0 Then Return FaltaDados("Falta a quantidade!", "Qtd")
+        Dim oProduto As DataRow = Produto(strProduto)
+        If oProduto Is Nothing Then Return Cancelado("O produto " & strProduto & " não existe!")
+        If oProduto("TemLote") = "S" AndAlso Linha("Lote", "Produto", strProduto, "Lote", strLote) Is Nothing Then Return FaltaDados("Falta o lote do produto " & strProduto & "!", "Lote")
+        If strDocumento = "" Then
+            strDocumento = ProximoNumero("Palete", strSerie)
+            NovaLinha("Palete", "Serie", strSerie, "Numero", strDocumento, "Data", Format(Date.Today, "yyyy-MM-dd"), "Estado", "A")
+        ElseIf PaleteAberta(strDocumento, oRecusa) Is Nothing Then
+            Return oRecusa
+        End If
+        NovaLinha("PaleteLinha", "Numero", strDocumento, "Linha", ProximaLinha(Linhas("PaleteLinha", "Numero", strDocumento)), "Produto", strProduto, "Lote", strLote, "Volumes", Numero(dbVolumes), "CaixaM", strCaixaM, "Qtd", Numero(dbQtd))
+        Return Sucesso(strDocumento)
+    End Function
+
+    <WebMethod(), SoapDocumentMethod(NS & "/PAL_AnularLinhaPalete", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Bare)>
+    Public Function PAL_AnularLinhaPalete(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByVal strDocumento As String, ByVal iLinha As Integer) As sttResultadoOperacao
+        Dim oRecusa As sttResultadoOperacao = Nothing
+        If PaleteAberta(strDocumento, oRecusa) Is Nothing Then Return oRecusa
+        Dim oLinha As DataRow = Linha("PaleteLinha", "Numero", strDocumento, "Linha", CStr(iLinha))
+        If oLinha Is Nothing Then Return Cancelado("A linha " & iLinha & " do documento " & strDocumento & " não existe!")
+        oLinha.Table.Rows.Remove(oLinha)
+        Return Sucesso()
+    End Function
+
+    <WebMethod(), SoapDocumentMethod(NS & "/PAL_FinalizaPalete", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Bare)>
+    Public Function PAL_FinalizaPalete(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByVal strDocumento As String) As sttResultadoOperacao
+        Dim oRecusa As sttResultadoOperacao = Nothing
+        Dim oPalete As DataRow = PaleteAberta(strDocumento, oRecusa)
+        If oPalete Is Nothing Then Return oRecusa
+        If Not Linhas("PaleteLinha", "Numero", strDocumento).Any() Then Return FaltaDados("O documento " & strDocumento & " não tem linhas!", "Produto")
+        oPalete("Estado") = "F"
+        Return Sucesso()
+    End Function
+
+    <WebMethod(), SoapDocumentMethod(NS & "/PAL_ReaberturaPalete", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Bare)>
+    Public Function PAL_ReaberturaPalete(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByVal strDocumento As String) As sttResultadoOperacao
+        Dim oPalete As DataRow = Linha("Palete", "Numero", strDocumento)
+        If oPalete Is Nothing Then Return Cancelado("O documento " & strDocumento & " não existe!")
+        If oPalete("Estado") = "A" Then Return Cancelado("O documento " & strDocumento & " já está aberto!")
+        oPalete("Estado") = "A"
+        Return Sucesso()
+    End Function
+
+    'Passos do ecrã de paletes (intAccao do cliente), que chegam como iAtalho
+    Private Const PAL_PASSO_PALETE As Integer = 2, PAL_PASSO_PRODUTO As Integer = 3, PAL_PASSO_LOTE As Integer = 4, PAL_PASSO_CAIXAM As Integer = 6
+
+    <WebMethod(), SoapDocumentMethod(NS & "/PAL_ObtemDadosSeleccao", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Bare)>
+    Public Function PAL_ObtemDadosSeleccao(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByVal iAtalho As Integer, ByVal strProduto As String, ByVal strFiltro As String, ByVal blnSoAbertas As Boolean, ByVal blnValidadeNaoUltrapassada As Boolean, ByRef dsSel As DataSet) As sttResultadoOperacao
+        Select Case iAtalho
+            Case PAL_PASSO_PALETE
+                dsSel = Seleccao(strFiltro, {"Documento", "Data", "Estado"}, From o As DataRow In Dados.Tables("Palete").Rows Where Not blnSoAbertas OrElse o("Estado") = "A"
+                                                                             Select New Object() {o("Numero"), o("Data"), o("Estado")})
+            Case PAL_PASSO_PRODUTO
+                dsSel = SeleccaoProdutos("", "", strFiltro, False)
+            Case PAL_PASSO_LOTE
+                dsSel = Seleccao(strFiltro, {"Lote", "Validade"}, From o In Linhas("Lote", "Produto", strProduto) Where Not blnValidadeNaoUltrapassada OrElse Data(o("DataValidade")) >= Date.Today
+                                                                  Select New Object() {o("Lote"), Format(Data(o("DataValidade")), "dd-MM-yyyy")})
+            Case PAL_PASSO_CAIXAM
+                dsSel = SeleccaoCaixas(strProduto, strFiltro)
+            Case Else
+                Return Cancelado("Este passo não tem lista!")
+        End Select
+        Return Sucesso()
+    End Function
+
+#End Region
+
 End Class
