@@ -998,8 +998,10 @@ Module mdTransferencia
         oTransferencia.blnTemVariasCaixasM = False
         oTransferencia.blnTemLote = True
 
-        oTransferencia.GrelhaProdutos.DataSource = Nothing
-        oTransferencia.grelhaResumo.DataSource = Nothing
+        ' Empty tables: a click on the products grid reads its DataSource as a DataTable, and
+        ' Mono's DataGrid fails when the focus leaves it unbound.
+        oTransferencia.GrelhaProdutos.DataSource = New DataTable
+        oTransferencia.grelhaResumo.DataSource = New DataTable
 
         oTransferencia.txtLeitura.Text = ""
         oTransferencia.lblLeitura.Text = "Arm. Origem"
