@@ -159,7 +159,7 @@ Module mdCargaRecolher
 
         CAR_REC_ValidaProduto = New sttResultadoOperacao
         CAR_REC_ValidaProduto.Resultado = ResultadoOperacao.Sucesso
-        If (Mid(strLeitura, 1, 3) = GS1_PREFIXO Or Mid(strLeitura, 1, 3) = EAN13_PREFIXO Or Mid(strLeitura, 1, 3) = EAN128_PREFIXO Or Mid(strLeitura, 1, 2) = GS1_PREFIXO_PESOVARIAVEL Or Mid(strLeitura, 1, 2) = GS1_PREFIXO_PESOVARIAVEL2 Or Mid(strLeitura, 1, 2) = GS1_PREFIXO_QTDVARIAVEL) And Len(strLeitura) >= 13 Then
+        If LeituraDeEtiqueta(strLeitura) Then
             CAR_REC_ValidaProduto = InterpretaEtiqueta(strLeitura, strProduto, strLote, Nothing, Nothing, strQtd, strVolumes)
         End If
         If CAR_REC_ValidaProduto.Resultado = ResultadoOperacao.Sucesso Then

@@ -59,6 +59,11 @@ Module mdComum
         wsServicoLogisticaDortano.Url = strUrl
     End Sub
 
+    ''' <summary>Whether a reading is a scanned label: a label's prefix and 13 characters at least.</summary>
+    Public Function LeituraDeEtiqueta(ByVal strLeitura As String) As Boolean
+        Return ({GS1_PREFIXO, EAN13_PREFIXO, EAN128_PREFIXO}.Contains(Mid(strLeitura, 1, 3)) Or {GS1_PREFIXO_PESOVARIAVEL, GS1_PREFIXO_PESOVARIAVEL2, GS1_PREFIXO_QTDVARIAVEL}.Contains(Mid(strLeitura, 1, 2))) And Len(strLeitura) >= 13
+    End Function
+
     ''' <summary>
     ''' Takes a scanned label apart; quantities come back as Val reads them. An EAN-13 gives the product's bar code; a variable weight or
     ''' quantity EAN-13 gives the product (positions 3 to 7) and the quantity (positions 8 to 12); a

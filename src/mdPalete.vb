@@ -136,7 +136,7 @@ Module mdPalete
 
         PAL_ValidaProduto = New sttResultadoOperacao
         PAL_ValidaProduto.Resultado = ResultadoOperacao.Sucesso
-        If (Mid(strLeitura, 1, 3) = GS1_PREFIXO Or Mid(strLeitura, 1, 3) = EAN13_PREFIXO Or Mid(strLeitura, 1, 3) = EAN128_PREFIXO Or Mid(strLeitura, 1, 2) = GS1_PREFIXO_PESOVARIAVEL Or Mid(strLeitura, 1, 2) = GS1_PREFIXO_PESOVARIAVEL2 Or Mid(strLeitura, 1, 2) = GS1_PREFIXO_QTDVARIAVEL) And Len(strLeitura) >= 13 Then
+        If LeituraDeEtiqueta(strLeitura) Then
             PAL_ValidaProduto = InterpretaEtiqueta(strLeitura, strProduto, strLote, Nothing, Nothing, strQtd, strVolumes)
         End If
         If PAL_ValidaProduto.Resultado = ResultadoOperacao.Sucesso Then
