@@ -1,5 +1,3 @@
-Imports BradaRo.Dortano.Logistica.PDA.UI.wsLogisticaDortano
-
 ''' <summary>
 ''' The step logic of the screen that creates or alters a load: the form's intAccao holds the
 ''' current step, and each reading is validated against the service before the step moves on.

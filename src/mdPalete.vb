@@ -1,5 +1,3 @@
-Imports BradaRo.Dortano.Logistica.PDA.UI.wsLogisticaDortano
-
 ''' <summary>
 ''' The step logic of the screen that breaks down pallets: the form's intAccao holds the current
 ''' step, and each reading is validated before the step moves on; a complete line is registered in

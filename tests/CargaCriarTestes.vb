@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>Creating and altering a load, through frmCargaCriar and mdCargaCriar as the menu opens them.</summary>
 <Collection("Servico")>
 Public Class CargaCriarTestes

@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>Picking a load, through frmCargaRecolher and mdCargaRecolher as the menu opens them.</summary>
 <Collection("Servico")>
 Public Class CargaRecolherTestes

@@ -1,7 +1,3 @@
-Imports System.Diagnostics
-Imports System.IO
-Imports System.Net
-
 ' Mono's Windows Forms fails when forms are made on several threads at once.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 

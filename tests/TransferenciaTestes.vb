@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>The stock transfer, through frmTransferencia and mdTransferencia as the menu opens them.</summary>
 <Collection("Servico")>
 Public Class TransferenciaTestes

@@ -3,11 +3,6 @@
 ' this Mono. It hosts ASP.NET on the folder stubs/site and hands it each request that an
 ' HttpListener takes, one at a time.
 ' Use: mono stubs/site/bin/Anfitriao.exe [port, 8089 if none]
-Imports System.IO
-Imports System.Net
-Imports System.Threading
-Imports System.Web
-Imports System.Web.Hosting
 
 Public Class Anfitriao
     Inherits MarshalByRefObject

@@ -4,12 +4,6 @@
 ' namespaces, Literal use, parameter style and parameter names. Answers are computed from the
 ' request and the sample data in stubs/dados.xml; what a call registers is kept in memory while
 ' the server runs. Printing is a device: what would be printed is written to stubs/impressoes/.
-Imports System.Globalization
-Imports System.IO
-Imports System.Web
-Imports System.Web.Services
-Imports System.Web.Services.Description
-Imports System.Web.Services.Protocols
 
 <WebService([Namespace]:="http://127.0.0.1/Dortano/wsLogisticaDortano"), WebServiceBinding(Name:="ServLogisticaDortanoSoap", [Namespace]:="http://127.0.0.1/Dortano/wsLogisticaDortano")>
 Public Class ServLogisticaDortano
