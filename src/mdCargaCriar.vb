@@ -26,7 +26,6 @@ Module mdCargaCriar
     ''' </summary>
     Public Sub CAR_CRI_ValidaLeitura(ByVal oCarga As frmCargaCriar)
         Dim oResultado As New sttResultadoOperacao
-        Dim dtmData As Date
 
         oCarga.txtLeitura.Text = UCase(Trim(oCarga.txtLeitura.Text))
 
@@ -67,7 +66,7 @@ Module mdCargaCriar
                 End If
 
             Case CAR_CRI_ACCAO_DATA
-                If Date.TryParseExact(oCarga.txtLeitura.Text, "dd-MM-yyyy", Nothing, Globalization.DateTimeStyles.None, dtmData) Then
+                If DataDoEcra(oCarga.txtLeitura.Text, "dd-MM-yyyy") <> Nothing Then
                     oCarga.txtData.Text = oCarga.txtLeitura.Text
                     oCarga.calData.Visible = False
                     CAR_CRI_TrataFuncao(CAR_CRI_ACCAO_HORA, oCarga)
@@ -77,7 +76,7 @@ Module mdCargaCriar
                 End If
 
             Case CAR_CRI_ACCAO_HORA
-                If Date.TryParseExact(oCarga.txtLeitura.Text, "HH:mm", Nothing, Globalization.DateTimeStyles.None, dtmData) Then
+                If DataDoEcra(oCarga.txtLeitura.Text, "HH:mm") <> Nothing Then
                     oCarga.txtHora.Text = oCarga.txtLeitura.Text
                     CAR_CRI_TrataFuncao(CAR_CRI_ACCAO_ENCOMENDA, oCarga)
                     MostraMensagem(oCarga.lblMensagem, "", enu_TIPOMSG.intSucesso)
@@ -218,7 +217,7 @@ Module mdCargaCriar
             MostraMensagem(oCarga.lblMensagem, "A carga " & oCarga.txtCarga.Text & " já existe! Para a alterar use " & CAR_CRI_ATALHO_ALTERAR & ".", enu_TIPOMSG.intErro)
             Exit Sub
         End If
-        oResultado = wsServicoLogisticaDortano.CAR_CRI_CriarCarga(gstrUtilizador, gstrPalavraChave, gstr_CAR_SerieCarga, oCarga.txtDistribuidor.Text, oCarga.txtViatura.Text, CAR_CRI_Data(oCarga.txtData.Text, "dd-MM-yyyy"), CAR_CRI_Data(oCarga.txtHora.Text, "HH:mm"), oCarga.dsEncomendas)
+        oResultado = wsServicoLogisticaDortano.CAR_CRI_CriarCarga(gstrUtilizador, gstrPalavraChave, gstr_CAR_SerieCarga, oCarga.txtDistribuidor.Text, oCarga.txtViatura.Text, DataDoEcra(oCarga.txtData.Text, "dd-MM-yyyy"), DataDoEcra(oCarga.txtHora.Text, "HH:mm"), oCarga.dsEncomendas)
         If oResultado.Resultado = ResultadoOperacao.Sucesso Then
             If CAR_CRI_CarregaCarga(oCarga, CStr(oResultado.ValorRetorno)) Then
                 CAR_CRI_TrataFuncao(CAR_CRI_ACCAO_VIATURA, oCarga)
@@ -237,7 +236,7 @@ Module mdCargaCriar
             MostraMensagem(oCarga.lblMensagem, "Não há carga para alterar! Para criar use " & CAR_CRI_ATALHO_CRIAR & ".", enu_TIPOMSG.intErro)
             Exit Sub
         End If
-        oResultado = wsServicoLogisticaDortano.CAR_CRI_AlterarCarga(gstrUtilizador, gstrPalavraChave, gstr_CAR_SerieCarga, oCarga.txtCarga.Text, oCarga.txtViatura.Text, CAR_CRI_Data(oCarga.txtData.Text, "dd-MM-yyyy"), CAR_CRI_Data(oCarga.txtHora.Text, "HH:mm"), oCarga.dsEncomendas)
+        oResultado = wsServicoLogisticaDortano.CAR_CRI_AlterarCarga(gstrUtilizador, gstrPalavraChave, gstr_CAR_SerieCarga, oCarga.txtCarga.Text, oCarga.txtViatura.Text, DataDoEcra(oCarga.txtData.Text, "dd-MM-yyyy"), DataDoEcra(oCarga.txtHora.Text, "HH:mm"), oCarga.dsEncomendas)
         If oResultado.Resultado = ResultadoOperacao.Sucesso Then
             MostraMensagem(oCarga.lblMensagem, "Carga " & oCarga.txtCarga.Text & " alterada com sucesso!", enu_TIPOMSG.intSucesso)
         Else
@@ -260,13 +259,6 @@ Module mdCargaCriar
             MostraResultado(oResultado)
         End If
     End Sub
-
-    ''' <summary>A date or hour of the screen, or no date (Date's default) where it is empty.</summary>
-    Private Function CAR_CRI_Data(ByVal strData As String, ByVal strFormato As String) As Date
-        Dim dtmData As Date
-        Date.TryParseExact(strData, strFormato, Nothing, Globalization.DateTimeStyles.None, dtmData)
-        Return dtmData
-    End Function
 
     ''' <summary>Moves one step back along the path that CAR_CRI_ValidaLeitura goes forward.</summary>
     Public Sub CAR_CRI_VoltarAtras(ByVal oCarga As frmCargaCriar)

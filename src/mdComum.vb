@@ -59,6 +59,13 @@ Module mdComum
         wsServicoLogisticaDortano.Url = strUrl
     End Sub
 
+    ''' <summary>A date or hour as a screen shows it (strFormato), or no date (Date's default) where it is empty or wrong.</summary>
+    Public Function DataDoEcra(ByVal strData As String, ByVal strFormato As String) As Date
+        Dim dtmData As Date
+        Date.TryParseExact(strData, strFormato, Nothing, Globalization.DateTimeStyles.None, dtmData)
+        Return dtmData
+    End Function
+
     ''' <summary>Whether a reading is a scanned label: a label's prefix and 13 characters at least.</summary>
     Public Function LeituraDeEtiqueta(ByVal strLeitura As String) As Boolean
         Return ({GS1_PREFIXO, EAN13_PREFIXO, EAN128_PREFIXO}.Contains(Mid(strLeitura, 1, 3)) Or {GS1_PREFIXO_PESOVARIAVEL, GS1_PREFIXO_PESOVARIAVEL2, GS1_PREFIXO_QTDVARIAVEL}.Contains(Mid(strLeitura, 1, 2))) And Len(strLeitura) >= 13

@@ -28,7 +28,6 @@ Module mdPalete
     ''' </summary>
     Public Sub PAL_ValidaLeitura(ByVal oPalete As frmPalete)
         Dim oResultado As New sttResultadoOperacao
-        Dim dtmData As Date
         oResultado.Resultado = ResultadoOperacao.Sucesso
 
         oPalete.txtLeitura.Text = UCase(Trim(oPalete.txtLeitura.Text))
@@ -41,7 +40,7 @@ Module mdPalete
 
         Select Case oPalete.intAccao
             Case PAL_ACCAO_DATA
-                If Date.TryParseExact(oPalete.txtLeitura.Text, "dd-MM-yyyy", Nothing, Globalization.DateTimeStyles.None, dtmData) Then
+                If DataDoEcra(oPalete.txtLeitura.Text, "dd-MM-yyyy") <> Nothing Then
                     oPalete.txtData.Text = oPalete.txtLeitura.Text
                     oPalete.calData.Visible = False
                     PAL_TrataFuncao(PAL_ACCAO_PALETE, oPalete)
@@ -103,13 +102,12 @@ Module mdPalete
     Private Function PAL_CarregaPalete(ByVal oPalete As frmPalete, ByVal strDocumento As String) As sttResultadoOperacao
         Dim strSerie As String = gstr_PAL_SeriePalete
         Dim strDescEstado As String = ""
-        Dim dtmData As Date
+        Dim dtmData As Date = DataDoEcra(oPalete.txtData.Text, "dd-MM-yyyy")
         Dim dtmDataProducao, dtmDataValidade As Date
         Dim strProduto As String = "", strDescProduto As String = "", strLote As String = ""
         Dim dsProdutos As New DataSet
         Dim dsResumo As New DataSet
 
-        Date.TryParseExact(oPalete.txtData.Text, "dd-MM-yyyy", Nothing, Globalization.DateTimeStyles.None, dtmData)
         PAL_CarregaPalete = wsServicoLogisticaDortano.PAL_ValidaPalete(gstrUtilizador, gstrPalavraChave, strSerie, strDocumento, oPalete.strEstadoPalete, strDescEstado, dtmData, strProduto, strDescProduto, strLote, dtmDataProducao, dtmDataValidade, dsProdutos, dsResumo)
         If PAL_CarregaPalete.Resultado = ResultadoOperacao.Sucesso Then
             oPalete.txtPalete.Text = strDocumento

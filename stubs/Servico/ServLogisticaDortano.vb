@@ -107,6 +107,21 @@ Public Class ServLogisticaDortano
         oStock("Qtd") = Numero(Val(oStock("Qtd")) + dblQtd)
     End Sub
 
+    ''' <summary>
+    ''' An open load or pallet document (a row of strTabela), or Nothing with why it can't change in
+    ''' oRecusa; strNome names it in that message ("A carga 3"), strFinalizado is its closed state.
+    ''' </summary>
+    Private Shared Function DocumentoAberto(ByVal strTabela As String, ByVal strNumero As String, ByVal strNome As String, ByVal strFinalizado As String, ByRef oRecusa As sttResultadoOperacao) As DataRow
+        Dim oDocumento As DataRow = Linha(strTabela, "Numero", strNumero)
+        If oDocumento Is Nothing Then
+            oRecusa = Cancelado(strNome & " não existe!")
+        ElseIf oDocumento("Estado") <> "A" Then
+            oRecusa = Cancelado(strNome & " está " & strFinalizado & "!")
+            oDocumento = Nothing
+        End If
+        Return oDocumento
+    End Function
+
     ''' <summary>Appends what a printer would print to its file under stubs/impressoes/.</summary>
     Private Shared Sub Imprime(ByVal strImpressora As String, ByVal strTexto As String)
         Dim strPasta As String = Path.Combine(Pasta(), "impressoes")
@@ -546,18 +561,6 @@ Public Class ServLogisticaDortano
 
 #Region "Recolher carga"
 
-    ''' <summary>An open load of the data, or why it can't be picked (in oRecusa).</summary>
-    Private Shared Function CargaAberta(ByVal strCarga As String, ByRef oRecusa As sttResultadoOperacao) As DataRow
-        Dim oCarga As DataRow = Linha("Carga", "Numero", strCarga)
-        If oCarga Is Nothing Then
-            oRecusa = Cancelado("A carga " & strCarga & " não existe!")
-        ElseIf oCarga("Estado") <> "A" Then
-            oRecusa = Cancelado("A carga " & strCarga & " está finalizada!")
-            oCarga = Nothing
-        End If
-        Return oCarga
-    End Function
-
     Private Shared Function EncomendasDaCarga(ByVal strCarga As String) As List(Of String)
         Return Linhas("CargaEncomenda", "Carga", strCarga).Select(Function(o) CStr(o("Encomenda"))).ToList()
     End Function
@@ -637,7 +640,7 @@ Public Class ServLogisticaDortano
     <WebMethod(), SoapDocumentMethod(NS & "/CAR_REC_RegistarRecolha", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>
     Public Function CAR_REC_RegistarRecolha(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByVal strDocumento As String, ByVal strProduto As String, ByVal strArmazem As String, ByVal strLocal As String, ByVal strLote As String, ByVal dblQtd As Double, ByVal dblVolumes As Double, ByVal strCaixaM As String, ByVal dblQtdCaixaM As Double, ByVal strSerie As String, ByVal strDistribuidor As String, ByVal strMatricula As String, ByVal intNumDias As Integer, ByVal dblPercentagemPermitida As Double, ByVal intPesoVariavel As Integer, ByVal strEncomenda As String, ByVal strRequisicao As String) As sttResultadoOperacao
         Dim oRecusa As sttResultadoOperacao = Nothing
-        If CargaAberta(strDocumento, oRecusa) Is Nothing Then Return oRecusa
+        If DocumentoAberto("Carga", strDocumento, "A carga " & strDocumento, "finalizada", oRecusa) Is Nothing Then Return oRecusa
         If dblQtd <= 0 Then Return FaltaDados("Falta a quantidade recolhida!", "Qtd")
         Dim oLinhaEncomenda As DataRow = Linha("LinhaEncomenda", "Numero", strEncomenda, "Produto", strProduto)
         If oLinhaEncomenda Is Nothing Then Return Cancelado("O produto " & strProduto & " não faz parte da encomenda " & strEncomenda & "!")
@@ -652,7 +655,7 @@ Public Class ServLogisticaDortano
     <WebMethod(), SoapDocumentMethod(NS & "/CAR_REC_RemoverLinha", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>
     Public Function CAR_REC_RemoverLinha(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByVal strCarga As String, ByVal intLinha As Integer) As sttResultadoOperacao
         Dim oRecusa As sttResultadoOperacao = Nothing
-        If CargaAberta(strCarga, oRecusa) Is Nothing Then Return oRecusa
+        If DocumentoAberto("Carga", strCarga, "A carga " & strCarga, "finalizada", oRecusa) Is Nothing Then Return oRecusa
         Dim oRecolha As DataRow = Linha("Recolha", "Carga", strCarga, "Linha", CStr(intLinha))
         If oRecolha Is Nothing Then Return Cancelado("A linha " & intLinha & " da carga " & strCarga & " não existe!")
         MoveStock(oRecolha("Armazem"), oRecolha("Local"), oRecolha("Produto"), oRecolha("Lote"), Val(oRecolha("Qtd")))
@@ -693,7 +696,7 @@ Public Class ServLogisticaDortano
     <WebMethod(), SoapDocumentMethod(NS & "/CAR_REC_FinalizarCarga", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Wrapped)>
     Public Function CAR_REC_FinalizarCarga(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByVal strCarga As String) As sttResultadoOperacao
         Dim oRecusa As sttResultadoOperacao = Nothing
-        Dim oCarga As DataRow = CargaAberta(strCarga, oRecusa)
+        Dim oCarga As DataRow = DocumentoAberto("Carga", strCarga, "A carga " & strCarga, "finalizada", oRecusa)
         If oCarga Is Nothing Then Return oRecusa
         oCarga("Estado") = "F"
         Return Sucesso()
@@ -748,18 +751,6 @@ Public Class ServLogisticaDortano
 #End Region
 
 #Region "Desmanchar paletes"
-
-    ''' <summary>An open pallet document, or why its lines can't change (in oRecusa).</summary>
-    Private Shared Function PaleteAberta(ByVal strDocumento As String, ByRef oRecusa As sttResultadoOperacao) As DataRow
-        Dim oPalete As DataRow = Linha("Palete", "Numero", strDocumento)
-        If oPalete Is Nothing Then
-            oRecusa = Cancelado("O documento " & strDocumento & " não existe!")
-        ElseIf oPalete("Estado") <> "A" Then
-            oRecusa = Cancelado("O documento " & strDocumento & " está finalizado!")
-            oPalete = Nothing
-        End If
-        Return oPalete
-    End Function
 
     <WebMethod(), SoapDocumentMethod(NS & "/PAL_PesquisaPaletesEmCurso", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Bare)>
     Public Function PAL_PesquisaPaletesEmCurso(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByRef strPaletesEmCurso As String) As sttResultadoOperacao
@@ -821,7 +812,7 @@ Public Class ServLogisticaDortano
         If strDocumento = "" Then
             strDocumento = ProximoNumero("Palete", strSerie)
             NovaLinha("Palete", "Serie", strSerie, "Numero", strDocumento, "Data", Format(Date.Today, "yyyy-MM-dd"), "Estado", "A")
-        ElseIf PaleteAberta(strDocumento, oRecusa) Is Nothing Then
+        ElseIf DocumentoAberto("Palete", strDocumento, "O documento " & strDocumento, "finalizado", oRecusa) Is Nothing Then
             Return oRecusa
         End If
         NovaLinha("PaleteLinha", "Numero", strDocumento, "Linha", ProximaLinha(Linhas("PaleteLinha", "Numero", strDocumento)), "Produto", strProduto, "Lote", strLote, "Volumes", Numero(dbVolumes), "CaixaM", strCaixaM, "Qtd", Numero(dbQtd))
@@ -831,7 +822,7 @@ Public Class ServLogisticaDortano
     <WebMethod(), SoapDocumentMethod(NS & "/PAL_AnularLinhaPalete", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Bare)>
     Public Function PAL_AnularLinhaPalete(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByVal strDocumento As String, ByVal iLinha As Integer) As sttResultadoOperacao
         Dim oRecusa As sttResultadoOperacao = Nothing
-        If PaleteAberta(strDocumento, oRecusa) Is Nothing Then Return oRecusa
+        If DocumentoAberto("Palete", strDocumento, "O documento " & strDocumento, "finalizado", oRecusa) Is Nothing Then Return oRecusa
         Dim oLinha As DataRow = Linha("PaleteLinha", "Numero", strDocumento, "Linha", CStr(iLinha))
         If oLinha Is Nothing Then Return Cancelado("A linha " & iLinha & " do documento " & strDocumento & " não existe!")
         oLinha.Table.Rows.Remove(oLinha)
@@ -841,7 +832,7 @@ Public Class ServLogisticaDortano
     <WebMethod(), SoapDocumentMethod(NS & "/PAL_FinalizaPalete", RequestNamespace:=NS, ResponseNamespace:=NS, Use:=SoapBindingUse.Literal, ParameterStyle:=SoapParameterStyle.Bare)>
     Public Function PAL_FinalizaPalete(ByVal strUtilizador As String, ByVal strPalavraChave As String, ByVal strDocumento As String) As sttResultadoOperacao
         Dim oRecusa As sttResultadoOperacao = Nothing
-        Dim oPalete As DataRow = PaleteAberta(strDocumento, oRecusa)
+        Dim oPalete As DataRow = DocumentoAberto("Palete", strDocumento, "O documento " & strDocumento, "finalizado", oRecusa)
         If oPalete Is Nothing Then Return oRecusa
         If Not Linhas("PaleteLinha", "Numero", strDocumento).Any() Then Return FaltaDados("O documento " & strDocumento & " não tem linhas!", "Produto")
         oPalete("Estado") = "F"
