@@ -44,7 +44,8 @@ Module mdProdutos
                 If oProdutos.intAccao = PRO_ACCAO_PRODUTO Then
 
                     'key
-                    oProdutos.GrelhaProdutos.DataSource = Nothing
+                    ' An empty table, not Nothing: Mono's DataGrid fails when the focus leaves it unbound.
+                    oProdutos.GrelhaProdutos.DataSource = New DataTable
                     sttStock = wsServicoLogisticaDortano.PRO_ValidaProduto(gstrUtilizador, gstrPalavraChave, oProdutos.txtLeitura.Text, oProdutos.strDescProduto1, oProdutos.strDescProduto2, oProdutos.strDescProduto3, dtLeitura)
 
                     If sttStock.Resultado = ResultadoOperacao.Sucesso Then
@@ -107,7 +108,7 @@ Module mdProdutos
         oProdutos.txtLeitura.Text = ""
         oProdutos.lblLeitura.Text = "Produto"
         oProdutos.picSel.Visible = True
-        oProdutos.GrelhaProdutos.DataSource = Nothing
+        oProdutos.GrelhaProdutos.DataSource = New DataTable
         oProdutos.lblMensagem.Text = ""
     End Sub
 

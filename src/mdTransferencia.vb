@@ -713,8 +713,8 @@ Module mdTransferencia
 
         'Caso se trate da mesma transferencia,
         'Podemos perder as definições da grelha ao recarregá-la
-        oTransferencia.GrelhaProdutos.DataSource = Nothing
-        oTransferencia.grelhaResumo.DataSource = Nothing
+        oTransferencia.GrelhaProdutos.DataSource = New DataTable
+        oTransferencia.grelhaResumo.DataSource = New DataTable
 
         oResultadoOperacao = wsServicoLogisticaDortano.TRA_ValidaTransferencia(gstrUtilizador, gstrPalavraChave, gstr_TRA_SerieTransferencia, oTransferencia.txtTransferencia.Text, dsProdutosTransferencia, dsResumoTransferencia)
         If oResultadoOperacao.Resultado = ResultadoOperacao.Sucesso Then

@@ -54,7 +54,10 @@ Public Class ProdutosTestes
         ' One digit is a code, not a shortcut: it goes to the service.
         Dim oJanelas As New Janelas(Sub() Le(oProdutos, "7"))
         Assert.Equal({PreparaCancelado("O produto 7 não existe!")}, oJanelas.Mensagens)
-        Assert.Null(oProdutos.GrelhaProdutos.DataSource)
+        ' A tap on the empty grid and back on the reading: the focus leaves a bound grid.
+        oProdutos.GrelhaProdutos.Focus()
+        oProdutos.txtLeitura.Focus()
+        Assert.Equal(0, CType(oProdutos.GrelhaProdutos.DataSource, DataTable).Rows.Count)
         oProdutos.Close()
     End Sub
 
@@ -66,7 +69,7 @@ Public Class ProdutosTestes
         Assert.Equal("", oProdutos.txtLeitura.Text)
         Assert.NotNull(oProdutos.GrelhaProdutos.DataSource)
         Le(oProdutos, PRO_ATALHO_LIMPAR)
-        Assert.Null(oProdutos.GrelhaProdutos.DataSource)
+        Assert.Equal(0, CType(oProdutos.GrelhaProdutos.DataSource, DataTable).Rows.Count)
         Assert.Equal("", oProdutos.lblMensagem.Text)
         Le(oProdutos, PRO_ATALHO_SAIR)
         Assert.True(oProdutos.IsDisposed)
