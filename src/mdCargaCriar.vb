@@ -106,7 +106,13 @@ Module mdCargaCriar
             Exit Sub
         End If
 
-        Dim oExistente As DataRow = dtEncomendas.Rows.Cast(Of DataRow).FirstOrDefault(Function(o) o("Encomenda").ToString() = strEncomenda)
+        Dim oExistente As DataRow = Nothing
+        For Each oLinha As DataRow In dtEncomendas.Rows
+            If oLinha("Encomenda").ToString() = strEncomenda Then
+                oExistente = oLinha
+                Exit For
+            End If
+        Next
         If oExistente Is Nothing Then
             dtEncomendas.Rows.Add(strEncomenda)
         Else
@@ -268,7 +274,11 @@ Module mdCargaCriar
                 CAR_CRI_TrataFuncao(CAR_CRI_ACCAO_CARGA, oCarga)
             Case CAR_CRI_ACCAO_VIATURA
                 ' A load that exists keeps its distributor: back to its number.
-                CAR_CRI_TrataFuncao(If(oCarga.txtCarga.Text = "", CAR_CRI_ACCAO_DISTRIBUIDOR, CAR_CRI_ACCAO_CARGA), oCarga)
+                If oCarga.txtCarga.Text = "" Then
+                    CAR_CRI_TrataFuncao(CAR_CRI_ACCAO_DISTRIBUIDOR, oCarga)
+                Else
+                    CAR_CRI_TrataFuncao(CAR_CRI_ACCAO_CARGA, oCarga)
+                End If
             Case CAR_CRI_ACCAO_DATA, CAR_CRI_ACCAO_HORA, CAR_CRI_ACCAO_ENCOMENDA
                 CAR_CRI_TrataFuncao(oCarga.intAccao - 1, oCarga)
         End Select
@@ -305,11 +315,26 @@ Module mdCargaCriar
 
     ''' <summary>The field of the current step is shown selected, the others normal.</summary>
     Public Sub CAR_CRI_MudaCorComponente(ByVal oCarga As frmCargaCriar)
-        Dim aCampos() As TextBox = {oCarga.txtCarga, oCarga.txtDistribuidor, oCarga.txtViatura, oCarga.txtData, oCarga.txtHora, oCarga.txtEncomenda}
-        For i As Integer = 0 To aCampos.Length - 1
-            ' The fields stand in the order of the steps, from CAR_CRI_ACCAO_CARGA.
-            aCampos(i).BackColor = If(oCarga.intAccao = CAR_CRI_ACCAO_CARGA + i, CORFUNDO_SELECCIONADO, CORFUNDO_NORMAL)
-        Next
+        oCarga.txtCarga.BackColor = CORFUNDO_NORMAL
+        oCarga.txtDistribuidor.BackColor = CORFUNDO_NORMAL
+        oCarga.txtViatura.BackColor = CORFUNDO_NORMAL
+        oCarga.txtData.BackColor = CORFUNDO_NORMAL
+        oCarga.txtHora.BackColor = CORFUNDO_NORMAL
+        oCarga.txtEncomenda.BackColor = CORFUNDO_NORMAL
+
+        If oCarga.intAccao = CAR_CRI_ACCAO_CARGA Then
+            oCarga.txtCarga.BackColor = CORFUNDO_SELECCIONADO
+        ElseIf oCarga.intAccao = CAR_CRI_ACCAO_DISTRIBUIDOR Then
+            oCarga.txtDistribuidor.BackColor = CORFUNDO_SELECCIONADO
+        ElseIf oCarga.intAccao = CAR_CRI_ACCAO_VIATURA Then
+            oCarga.txtViatura.BackColor = CORFUNDO_SELECCIONADO
+        ElseIf oCarga.intAccao = CAR_CRI_ACCAO_DATA Then
+            oCarga.txtData.BackColor = CORFUNDO_SELECCIONADO
+        ElseIf oCarga.intAccao = CAR_CRI_ACCAO_HORA Then
+            oCarga.txtHora.BackColor = CORFUNDO_SELECCIONADO
+        ElseIf oCarga.intAccao = CAR_CRI_ACCAO_ENCOMENDA Then
+            oCarga.txtEncomenda.BackColor = CORFUNDO_SELECCIONADO
+        End If
     End Sub
 
     ''' <summary>

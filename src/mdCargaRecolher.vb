@@ -64,7 +64,11 @@ Module mdCargaRecolher
                 If oResultado.Resultado = ResultadoOperacao.Sucesso Then
                     If strArmazem <> oRecolha.txtArmazem.Text Then oRecolha.txtLocal.Text = ""
                     oRecolha.txtArmazem.Text = strArmazem
-                    CAR_REC_TrataFuncao(If(oRecolha.blnValidaLocal, CAR_REC_ACCAO_LOCAL, CAR_REC_ACCAO_PRODUTO), oRecolha)
+                    If oRecolha.blnValidaLocal Then
+                        CAR_REC_TrataFuncao(CAR_REC_ACCAO_LOCAL, oRecolha)
+                    Else
+                        CAR_REC_TrataFuncao(CAR_REC_ACCAO_PRODUTO, oRecolha)
+                    End If
                     MostraMensagem(oRecolha.lblMensagem, strArmazem & " - " & oRecolha.strDescArmazem, enu_TIPOMSG.intSucesso)
                 End If
 
@@ -94,6 +98,7 @@ Module mdCargaRecolher
                         oRecolha.txtQtd.Text = oRecolha.dblQtdCaixaM * Val(oRecolha.txtVolumes.Text)
                         CAR_REC_TrataFuncao(CAR_REC_ACCAO_QTD, oRecolha)
                     End If
+                    MostraMensagem(oRecolha.lblMensagem, "", enu_TIPOMSG.intSucesso)
                 Else
                     MostraMensagem(oRecolha.lblMensagem, "Nº de volumes incorrecto! Exemplo: 3", enu_TIPOMSG.intErro)
                 End If
@@ -262,8 +267,11 @@ Module mdCargaRecolher
             Exit Sub
         End If
         If dtDiferencas IsNot Nothing AndAlso dtDiferencas.Rows.Count > 0 Then
-            Dim strDiferencas As String = String.Join(vbCrLf, dtDiferencas.Rows.Cast(Of DataRow).Select(Function(o) String.Join(" ", o.ItemArray)))
-            If MsgBox("Encomendas com quantidade recolhida diferente:" & vbCrLf & strDiferencas & vbCrLf & "Deseja finalizar a carga?", MsgBoxStyle.YesNo, gstrTitulo) <> MsgBoxResult.Yes Then Exit Sub
+            Dim strDiferencas As String = ""
+            For Each oLinha As DataRow In dtDiferencas.Rows
+                strDiferencas = strDiferencas & vbCrLf & String.Join(" ", oLinha.ItemArray)
+            Next
+            If MsgBox("Encomendas com quantidade recolhida diferente:" & strDiferencas & vbCrLf & "Deseja finalizar a carga?", MsgBoxStyle.YesNo, gstrTitulo) <> MsgBoxResult.Yes Then Exit Sub
         End If
         oResultado = wsServicoLogisticaDortano.CAR_REC_FinalizarCarga(gstrUtilizador, gstrPalavraChave, oRecolha.txtCarga.Text)
         CAR_REC_MudaEstado(oRecolha, oResultado, "Carga " & oRecolha.txtCarga.Text & " finalizada!")
@@ -337,7 +345,11 @@ Module mdCargaRecolher
                 Case CAR_REC_ACCAO_CAIXAM
                     CAR_REC_Passo(oRecolha, "Caixa M.", oRecolha.txtCaixaM)
                 Case CAR_REC_ACCAO_QTD
-                    CAR_REC_Passo(oRecolha, If(UCase(oRecolha.strUnidStk) = "KG", "Peso", "Qtd."), oRecolha.txtQtd)
+                    If UCase(oRecolha.strUnidStk) = "KG" Then
+                        CAR_REC_Passo(oRecolha, "Peso", oRecolha.txtQtd)
+                    Else
+                        CAR_REC_Passo(oRecolha, "Qtd.", oRecolha.txtQtd)
+                    End If
             End Select
         End If
         CAR_REC_MudaCorComponente(oRecolha)
@@ -356,14 +368,22 @@ Module mdCargaRecolher
             Case CAR_REC_ACCAO_ENCOMENDA, CAR_REC_ACCAO_REQUISICAO, CAR_REC_ACCAO_ARMAZEM, CAR_REC_ACCAO_LOCAL, CAR_REC_ACCAO_CAIXAM
                 CAR_REC_TrataFuncao(oRecolha.intAccao - 1, oRecolha)
             Case CAR_REC_ACCAO_PRODUTO
-                CAR_REC_TrataFuncao(If(oRecolha.blnValidaLocal, CAR_REC_ACCAO_LOCAL, CAR_REC_ACCAO_ARMAZEM), oRecolha)
+                If oRecolha.blnValidaLocal Then
+                    CAR_REC_TrataFuncao(CAR_REC_ACCAO_LOCAL, oRecolha)
+                Else
+                    CAR_REC_TrataFuncao(CAR_REC_ACCAO_ARMAZEM, oRecolha)
+                End If
             Case CAR_REC_ACCAO_LOTE
                 CAR_REC_TrataFuncao(CAR_REC_ACCAO_PRODUTO, oRecolha)
             Case CAR_REC_ACCAO_VOLUMES, CAR_REC_ACCAO_QTD
                 If oRecolha.intAccao = CAR_REC_ACCAO_QTD And oRecolha.blnTemCaixasM Then
                     CAR_REC_TrataFuncao(CAR_REC_ACCAO_VOLUMES, oRecolha)
                 Else
-                    CAR_REC_TrataFuncao(If(oRecolha.blnTemLote, CAR_REC_ACCAO_LOTE, CAR_REC_ACCAO_PRODUTO), oRecolha)
+                    If oRecolha.blnTemLote Then
+                        CAR_REC_TrataFuncao(CAR_REC_ACCAO_LOTE, oRecolha)
+                    Else
+                        CAR_REC_TrataFuncao(CAR_REC_ACCAO_PRODUTO, oRecolha)
+                    End If
                 End If
         End Select
         oRecolha.txtLeitura.SelectAll()
@@ -397,11 +417,38 @@ Module mdCargaRecolher
     ''' locations, and the box of a product with a single one, are shown unavailable.
     ''' </summary>
     Public Sub CAR_REC_MudaCorComponente(ByVal oRecolha As frmCargaRecolher)
-        Dim aCampos() As TextBox = {oRecolha.txtCarga, oRecolha.txtEncomenda, oRecolha.txtRequisicao, oRecolha.txtArmazem, oRecolha.txtLocal, oRecolha.txtProduto, oRecolha.txtLote, oRecolha.txtVolumes, oRecolha.txtCaixaM, oRecolha.txtQtd}
-        For i As Integer = 0 To aCampos.Length - 1
-            ' The fields stand in the order of the steps, from CAR_REC_ACCAO_CARGA.
-            aCampos(i).BackColor = If(oRecolha.intAccao = CAR_REC_ACCAO_CARGA + i, CORFUNDO_SELECCIONADO, CORFUNDO_NORMAL)
-        Next
+        oRecolha.txtCarga.BackColor = CORFUNDO_NORMAL
+        oRecolha.txtEncomenda.BackColor = CORFUNDO_NORMAL
+        oRecolha.txtRequisicao.BackColor = CORFUNDO_NORMAL
+        oRecolha.txtArmazem.BackColor = CORFUNDO_NORMAL
+        oRecolha.txtLocal.BackColor = CORFUNDO_NORMAL
+        oRecolha.txtProduto.BackColor = CORFUNDO_NORMAL
+        oRecolha.txtLote.BackColor = CORFUNDO_NORMAL
+        oRecolha.txtVolumes.BackColor = CORFUNDO_NORMAL
+        oRecolha.txtCaixaM.BackColor = CORFUNDO_NORMAL
+        oRecolha.txtQtd.BackColor = CORFUNDO_NORMAL
+
+        If oRecolha.intAccao = CAR_REC_ACCAO_CARGA Then
+            oRecolha.txtCarga.BackColor = CORFUNDO_SELECCIONADO
+        ElseIf oRecolha.intAccao = CAR_REC_ACCAO_ENCOMENDA Then
+            oRecolha.txtEncomenda.BackColor = CORFUNDO_SELECCIONADO
+        ElseIf oRecolha.intAccao = CAR_REC_ACCAO_REQUISICAO Then
+            oRecolha.txtRequisicao.BackColor = CORFUNDO_SELECCIONADO
+        ElseIf oRecolha.intAccao = CAR_REC_ACCAO_ARMAZEM Then
+            oRecolha.txtArmazem.BackColor = CORFUNDO_SELECCIONADO
+        ElseIf oRecolha.intAccao = CAR_REC_ACCAO_LOCAL Then
+            oRecolha.txtLocal.BackColor = CORFUNDO_SELECCIONADO
+        ElseIf oRecolha.intAccao = CAR_REC_ACCAO_PRODUTO Then
+            oRecolha.txtProduto.BackColor = CORFUNDO_SELECCIONADO
+        ElseIf oRecolha.intAccao = CAR_REC_ACCAO_LOTE Then
+            oRecolha.txtLote.BackColor = CORFUNDO_SELECCIONADO
+        ElseIf oRecolha.intAccao = CAR_REC_ACCAO_VOLUMES Then
+            oRecolha.txtVolumes.BackColor = CORFUNDO_SELECCIONADO
+        ElseIf oRecolha.intAccao = CAR_REC_ACCAO_CAIXAM Then
+            oRecolha.txtCaixaM.BackColor = CORFUNDO_SELECCIONADO
+        ElseIf oRecolha.intAccao = CAR_REC_ACCAO_QTD Then
+            oRecolha.txtQtd.BackColor = CORFUNDO_SELECCIONADO
+        End If
         If Not oRecolha.blnValidaLocal Then oRecolha.txtLocal.BackColor = CORFUNDO_INDISPONIVEL
         If Not oRecolha.blnTemVariasCaixasM Then oRecolha.txtCaixaM.BackColor = CORFUNDO_INDISPONIVEL
     End Sub

@@ -44,6 +44,7 @@ Module mdPalete
                     oPalete.txtData.Text = oPalete.txtLeitura.Text
                     oPalete.calData.Visible = False
                     PAL_TrataFuncao(PAL_ACCAO_PALETE, oPalete)
+                    MostraMensagem(oPalete.lblMensagem, "", enu_TIPOMSG.intSucesso)
                 Else
                     MostraMensagem(oPalete.lblMensagem, "Data incorrecta! Exemplo: 31-12-2026", enu_TIPOMSG.intErro)
                 End If
@@ -69,6 +70,7 @@ Module mdPalete
                         oPalete.txtQtd.Text = oPalete.dblQtdCaixaM * Val(oPalete.txtVolumes.Text)
                         PAL_TrataFuncao(PAL_ACCAO_QTD, oPalete)
                     End If
+                    MostraMensagem(oPalete.lblMensagem, "", enu_TIPOMSG.intSucesso)
                 Else
                     MostraMensagem(oPalete.lblMensagem, "Nº de volumes incorrecto! Exemplo: 3", enu_TIPOMSG.intErro)
                 End If
@@ -140,7 +142,11 @@ Module mdPalete
         End If
         If PAL_ValidaProduto.Resultado = ResultadoOperacao.Sucesso Then
             oPalete.txtProduto.Text = strProduto
-            oPalete.lblQtd.Text = If(UCase(oPalete.strUnidStk) = "KG", "Peso", "Qtd.")
+            If UCase(oPalete.strUnidStk) = "KG" Then
+                oPalete.lblQtd.Text = "Peso"
+            Else
+                oPalete.lblQtd.Text = "Qtd."
+            End If
             MostraMensagem(oPalete.lblMensagem, strProduto & " - " & oPalete.strDescProduto1 & " " & oPalete.strDescProduto2 & " " & oPalete.strDescProduto3, enu_TIPOMSG.intSucesso)
             If strLote <> "" Then PAL_ValidaProduto = PAL_ValidaLote(oPalete, strLote)
         End If
@@ -282,7 +288,11 @@ Module mdPalete
                 If oPalete.intAccao = PAL_ACCAO_QTD And oPalete.blnTemCaixasM Then
                     PAL_TrataFuncao(PAL_ACCAO_VOLUMES, oPalete)
                 Else
-                    PAL_TrataFuncao(If(oPalete.blnTemLote, PAL_ACCAO_LOTE, PAL_ACCAO_PRODUTO), oPalete)
+                    If oPalete.blnTemLote Then
+                        PAL_TrataFuncao(PAL_ACCAO_LOTE, oPalete)
+                    Else
+                        PAL_TrataFuncao(PAL_ACCAO_PRODUTO, oPalete)
+                    End If
                 End If
         End Select
         oPalete.txtLeitura.SelectAll()
@@ -312,11 +322,29 @@ Module mdPalete
 
     ''' <summary>The field of the current step is shown selected; the box of a product with a single one, unavailable.</summary>
     Public Sub PAL_MudaCorComponente(ByVal oPalete As frmPalete)
-        Dim aCampos() As TextBox = {oPalete.txtData, oPalete.txtPalete, oPalete.txtProduto, oPalete.txtLote, oPalete.txtVolumes, oPalete.txtCaixaM, oPalete.txtQtd}
-        For i As Integer = 0 To aCampos.Length - 1
-            ' The fields stand in the order of the steps, from PAL_ACCAO_DATA.
-            aCampos(i).BackColor = If(oPalete.intAccao = PAL_ACCAO_DATA + i, CORFUNDO_SELECCIONADO, CORFUNDO_NORMAL)
-        Next
+        oPalete.txtData.BackColor = CORFUNDO_NORMAL
+        oPalete.txtPalete.BackColor = CORFUNDO_NORMAL
+        oPalete.txtProduto.BackColor = CORFUNDO_NORMAL
+        oPalete.txtLote.BackColor = CORFUNDO_NORMAL
+        oPalete.txtVolumes.BackColor = CORFUNDO_NORMAL
+        oPalete.txtCaixaM.BackColor = CORFUNDO_NORMAL
+        oPalete.txtQtd.BackColor = CORFUNDO_NORMAL
+
+        If oPalete.intAccao = PAL_ACCAO_DATA Then
+            oPalete.txtData.BackColor = CORFUNDO_SELECCIONADO
+        ElseIf oPalete.intAccao = PAL_ACCAO_PALETE Then
+            oPalete.txtPalete.BackColor = CORFUNDO_SELECCIONADO
+        ElseIf oPalete.intAccao = PAL_ACCAO_PRODUTO Then
+            oPalete.txtProduto.BackColor = CORFUNDO_SELECCIONADO
+        ElseIf oPalete.intAccao = PAL_ACCAO_LOTE Then
+            oPalete.txtLote.BackColor = CORFUNDO_SELECCIONADO
+        ElseIf oPalete.intAccao = PAL_ACCAO_VOLUMES Then
+            oPalete.txtVolumes.BackColor = CORFUNDO_SELECCIONADO
+        ElseIf oPalete.intAccao = PAL_ACCAO_CAIXAM Then
+            oPalete.txtCaixaM.BackColor = CORFUNDO_SELECCIONADO
+        ElseIf oPalete.intAccao = PAL_ACCAO_QTD Then
+            oPalete.txtQtd.BackColor = CORFUNDO_SELECCIONADO
+        End If
         If Not oPalete.blnTemVariasCaixasM Then oPalete.txtCaixaM.BackColor = CORFUNDO_INDISPONIVEL
     End Sub
 

@@ -111,6 +111,12 @@ Public Class CargaRecolherTestes
         oJanelas = New Janelas(Sub() Prime(oRecolha, Keys.F1), Escolhe("L2601", lstListas))
         Assert.False(lstListas.Last().Columns.Contains("Qtd"))
         Assert.DoesNotContain("L2401", lstListas.Last().Rows.Cast(Of DataRow).Select(Function(o) o(0).ToString()))
+        ' Wrong volumes are refused; good ones move on to the box and clear the error line.
+        oJanelas = New Janelas(Sub() Le(oRecolha, "1X"))
+        Assert.Equal({"Nº de volumes incorrecto! Exemplo: 3"}, oJanelas.Mensagens)
+        Le(oRecolha, "1")
+        Assert.Equal({CAR_REC_ACCAO_CAIXAM.ToString(), ""}, {oRecolha.intAccao.ToString(), oRecolha.lblMensagem.Text})
+        Prime(oRecolha, Keys.F5)
         Prime(oRecolha, Keys.F5)
         oJanelas = New Janelas(Sub() Le(oRecolha, "", Keys.F2), Escolhe("L2401", lstListas))
         Assert.True(lstListas.Last().Columns.Contains("Qtd"))

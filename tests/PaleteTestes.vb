@@ -55,7 +55,9 @@ Public Class PaleteTestes
         Dim oPalete As frmPalete = AbrePalete()
         Dim oJanelas As New Janelas(Sub() Le(oPalete, "32-12-2026"))
         Assert.Equal({"Data incorrecta! Exemplo: 31-12-2026"}, oJanelas.Mensagens)
+        ' A good reading clears the error line.
         Le(oPalete, "16-12-2026")
+        Assert.Equal("", oPalete.lblMensagem.Text)
 
         ' F1 lists the open documents; the pick is read.
         Dim lstListas As New List(Of DataTable)
@@ -82,8 +84,11 @@ Public Class PaleteTestes
         Assert.Empty(oJanelas.Mensagens)
         Assert.DoesNotContain("L2401", lstListas.Last().Rows.Cast(Of DataRow).Select(Function(o) o(0).ToString()))
         ' Product 10001 comes in two boxes: the box is asked after the volumes.
+        oJanelas = New Janelas(Sub() Le(oPalete, "3X"))
+        Assert.Equal({"Nº de volumes incorrecto! Exemplo: 3"}, oJanelas.Mensagens)
         Le(oPalete, "3")
         Assert.Equal(PAL_ACCAO_CAIXAM, oPalete.intAccao)
+        Assert.Equal("", oPalete.lblMensagem.Text)
         oJanelas = New Janelas(Sub() Prime(oPalete, Keys.F1), Escolhe("CX06", lstListas))
         Assert.Equal({"CX12", "CX06"}, lstListas.Last().Rows.Cast(Of DataRow).Select(Function(o) o(0).ToString()))
         Assert.Equal("18", oPalete.txtQtd.Text)
