@@ -132,6 +132,7 @@ Module mdCargaCriar
             oCarga.GrelhaLinhasEncomendas.DataSource = oCarga.dsLinhasEncomendas.Tables(0)
             oCarga.txtEncomenda.Text = strEncomenda
             oCarga.txtLeitura.Text = ""
+            oCarga.txtLeitura.Focus()
             MostraMensagem(oCarga.lblMensagem, dtEncomendas.Rows.Count & " encomenda(s) na carga", enu_TIPOMSG.intSucesso)
         Else
             MostraResultado(oResultado)

@@ -22,7 +22,9 @@ Public Class CargaCriarTestes
     Public Sub DistribuidorViaturaDataHoraEDuasEncomendasCriamACargaQueSeLeAlteraEImprime()
         Dim oCarga As frmCargaCriar = AbreCarga()
         Assert.Equal(CAR_CRI_ACCAO_DISTRIBUIDOR, oCarga.intAccao)
-        LeVarias(oCarga, "D01", "AA-00-AA", "20-12-2026", "08:30", "1001", "1003")
+        LeVarias(oCarga, "D01", "AA-00-AA", "20-12-2026", "08:30", "1001")
+        Assert.Same(oCarga.txtLeitura, oCarga.ActiveControl)
+        Le(oCarga, "1003")
         Assert.Equal({"1001", "1003"}, Coluna(oCarga.GrelhaEncomendas, "Encomenda"))
         Assert.Equal({"10001", "10002", "10001"}, Coluna(oCarga.GrelhaLinhasEncomendas, "Produto"))
 
