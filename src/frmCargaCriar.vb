@@ -33,6 +33,7 @@ Public Class frmCargaCriar
             Cursor.Current = Cursors.Default
 
         Catch ex As Exception
+            Cursor.Current = Cursors.Default
             ' The error is shown and not rethrown, so the screen stays open after a failed step.
             MsgBox(ex.Message, vbCritical, gstrTitulo)
         End Try
@@ -58,6 +59,7 @@ Public Class frmCargaCriar
             Cursor.Current = Cursors.Default
 
         Catch ex As Exception
+            Cursor.Current = Cursors.Default
             MsgBox(ex.Message, vbCritical, gstrTitulo)
         End Try
     End Sub

@@ -51,6 +51,7 @@ Public Class frmCargaRecolher
             End Select
             Cursor.Current = Cursors.Default
         Catch ex As Exception
+            Cursor.Current = Cursors.Default
             MsgBox(ex.Message, MsgBoxStyle.Critical, gstrTitulo)
         End Try
     End Sub
@@ -66,6 +67,7 @@ Public Class frmCargaRecolher
             End Select
             Cursor.Current = Cursors.Default
         Catch ex As Exception
+            Cursor.Current = Cursors.Default
             MsgBox(ex.Message, MsgBoxStyle.Critical, gstrTitulo)
         End Try
     End Sub

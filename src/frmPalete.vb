@@ -44,6 +44,7 @@ Public Class frmPalete
 
             Cursor.Current = Cursors.Default
         Catch ex As Exception
+            Cursor.Current = Cursors.Default
             MsgBox(ex.Message, MsgBoxStyle.Critical, gstrTitulo)
         End Try
 

@@ -28,6 +28,7 @@ Public Class frmProdutos
             End Select
             Cursor.Current = Cursors.Default
         Catch ex As Exception
+            Cursor.Current = Cursors.Default
             MsgBox(ex.Message, MsgBoxStyle.Critical, mdComumUI.gstrTitulo)
         End Try
     End Sub

@@ -71,6 +71,7 @@ Public Class frmTransferencia
             Cursor.Current = Cursors.Default
 
         Catch Err
+            Cursor.Current = Cursors.Default
             ' Any error from a TRA_ routine is shown as a critical message, and the key is then
             ' dropped.
             MsgBox(Err.Message(), MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, gstrTitulo)
@@ -105,6 +106,7 @@ Public Class frmTransferencia
             Cursor.Current = Cursors.Default
 
         Catch Err
+            Cursor.Current = Cursors.Default
             MsgBox(Err.Message(), MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, gstrTitulo)
         End Try
 

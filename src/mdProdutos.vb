@@ -208,6 +208,7 @@ Fim:
 
         oProdutos.GrelhaProdutos.TableStyles.Clear()
         oProdutos.GrelhaProdutos.TableStyles.Add(ts)
+        g.Dispose()
 
     End Sub
 

@@ -1292,6 +1292,7 @@ Module mdTransferencia
         tableResumo.GridColumnStyles.Add(colLocDes1)
 
         oTransferencia.grelhaResumo.TableStyles.Add(tableResumo)
+        oGrafico.Dispose()
 
     End Sub
 
