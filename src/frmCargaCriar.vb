@@ -52,7 +52,7 @@ Public Class frmCargaCriar
                 ' Enter, as typed or as sent by the scanner after a read, submits the text in the
                 ' reading field for validation. KeyPreview routes it here before the focused text
                 ' box.
-                Case Chr(13)
+                Case Convert.ToChar(Keys.Enter)
                     CAR_CRI_ValidaLeitura(Me)
 
             End Select
@@ -88,11 +88,11 @@ Public Class frmCargaCriar
     ''' <param name="sender">Componente que gerou o evento</param>
     ''' <param name="e">argumentos do evento</param>
     Private Sub picInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picInfo.Click
-        MsgBox(CAR_CRI_ATALHO_VOLTAR + " - Voltar atrás" & Chr(13) & Chr(10) & _
-                                CAR_CRI_ATALHO_LIMPAR + " - Limpar informação" & Chr(13) & Chr(10) & _
-                                CAR_CRI_ATALHO_CRIAR + " - Criar carga" & Chr(13) & Chr(10) & _
-                                CAR_CRI_ATALHO_ALTERAR + " - Alterar carga" & Chr(13) & Chr(10) & _
-                                CAR_CRI_ATALHO_IMPRIMIRRESUMO + " - Imprimir resumo" & Chr(13) & Chr(10) & _
+        MsgBox(CAR_CRI_ATALHO_VOLTAR + " - Voltar atrás" & vbCrLf & _
+                                CAR_CRI_ATALHO_LIMPAR + " - Limpar informação" & vbCrLf & _
+                                CAR_CRI_ATALHO_CRIAR + " - Criar carga" & vbCrLf & _
+                                CAR_CRI_ATALHO_ALTERAR + " - Alterar carga" & vbCrLf & _
+                                CAR_CRI_ATALHO_IMPRIMIRRESUMO + " - Imprimir resumo" & vbCrLf & _
                                 CAR_CRI_ATALHO_SAIR + " - Sair", vbInformation, gstrTitulo)
     End Sub
 
@@ -116,7 +116,7 @@ Public Class frmCargaCriar
         ' An empty field means no vehicle has been read yet, so no message is shown. Focus goes
         ' back to the reading field so the next scan lands there.
         If txtViatura.Text <> "" Then
-            MsgBox(txtViatura.Text & Chr(13) & Chr(10) & strDescViatura, vbInformation, "Viatura")
+            MsgBox(txtViatura.Text & vbCrLf & strDescViatura, vbInformation, "Viatura")
             txtLeitura.Focus()
 
         End If
@@ -131,7 +131,7 @@ Public Class frmCargaCriar
         ' With no distributor read yet, nothing is shown. Focus goes back to the reading field
         ' afterwards, as for the vehicle.
         If txtDistribuidor.Text <> "" Then
-            MsgBox(txtDistribuidor.Text & Chr(13) & Chr(10) & strDescDistribuidor, vbInformation, "Distribuidor")
+            MsgBox(txtDistribuidor.Text & vbCrLf & strDescDistribuidor, vbInformation, "Distribuidor")
             txtLeitura.Focus()
 
         End If

@@ -106,7 +106,7 @@ Public Class frmPalete
     Private Sub picProduto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picProduto.Click
         If Me.txtProduto.Text <> "" Then
 
-            MsgBox(Me.txtProduto.Text & Chr(13) & Chr(10) & _
+            MsgBox(Me.txtProduto.Text & vbCrLf & _
                     strDescProduto1 & " " & strDescProduto2 & " " & strDescProduto3, _
                     MsgBoxStyle.Information, "Produto")
             Me.txtLeitura.Focus()
@@ -116,7 +116,7 @@ Public Class frmPalete
     Private Sub picCaixaM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picCaixaM.Click
         If Me.txtCaixaM.Text <> "" Then
 
-            MsgBox(Me.txtCaixaM.Text & Chr(13) & Chr(10) & strDescCaixaM, _
+            MsgBox(Me.txtCaixaM.Text & vbCrLf & strDescCaixaM, _
                     MsgBoxStyle.Information, "Caixa Mestra")
             Me.txtLeitura.Focus()
         End If
@@ -124,10 +124,10 @@ Public Class frmPalete
 
     Private Sub picInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picInfo.Click
 
-        MsgBox(PAL_ATALHO_VOLTAR & " - Voltar atrás" & Chr(13) & Chr(10) & _
-                PAL_ATALHO_LIMPAR & " - Limpar informação" & Chr(13) & Chr(10) & _
-                PAL_ATALHO_FIM & " - Finalizar palete" & Chr(13) & Chr(10) & _
-                PAL_ATALHO_REABRIR & " - Reabrir palete" & Chr(13) & Chr(10) & _
+        MsgBox(PAL_ATALHO_VOLTAR & " - Voltar atrás" & vbCrLf & _
+                PAL_ATALHO_LIMPAR & " - Limpar informação" & vbCrLf & _
+                PAL_ATALHO_FIM & " - Finalizar palete" & vbCrLf & _
+                PAL_ATALHO_REABRIR & " - Reabrir palete" & vbCrLf & _
                 PAL_ATALHO_SAIR & " - Sair do desmanchar", MsgBoxStyle.Information, gstrTitulo)
 
     End Sub

@@ -356,7 +356,7 @@ Module mdCargaCriar
             frmSel.Dispose()
 
             oCarga.txtLeitura.Text = Trim(strRetorna)
-            If strRetorna <> "" Then oCarga.frmCargaCriar_KeyPress(Nothing, New KeyPressEventArgs(Chr(13)))
+            If strRetorna <> "" Then oCarga.frmCargaCriar_KeyPress(Nothing, New KeyPressEventArgs(Convert.ToChar(Keys.Enter)))
             oCarga.txtLeitura.Focus()
         Else
             MostraResultado(oResultado)

@@ -472,7 +472,7 @@ Module mdCargaRecolher
             frmSel.Dispose()
 
             oRecolha.txtLeitura.Text = Trim(strRetorna)
-            If strRetorna <> "" Then oRecolha.frmCargaRecolher_KeyPress(Nothing, New KeyPressEventArgs(ChrW(13)))
+            If strRetorna <> "" Then oRecolha.frmCargaRecolher_KeyPress(Nothing, New KeyPressEventArgs(Convert.ToChar(Keys.Enter)))
             oRecolha.txtLeitura.Focus()
         Else
             MostraResultado(oResultado)

@@ -138,9 +138,9 @@ Module mdProdutos
             ' so the field is cleared.
             If strRetorna <> "" Then
                 oProdutos.txtLeitura.Text = Trim(strRetorna)
-                ' KeyEventArgs(13) replays the Enter key, so a picked code goes through the same
-                ' key handling as a typed or scanned one.
-                oProdutos.frmProdutos_KeyDown(Nothing, New System.Windows.Forms.KeyEventArgs(13))
+                ' Replays the Enter key, so a picked code goes through the same key handling as a
+                ' typed or scanned one.
+                oProdutos.frmProdutos_KeyDown(Nothing, New System.Windows.Forms.KeyEventArgs(Keys.Enter))
                 oProdutos.Show()
                 oProdutos.Focus()
                 oProdutos.txtLeitura.Focus()
