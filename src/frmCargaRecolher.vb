@@ -62,7 +62,7 @@ Public Class frmCargaRecolher
             Select Case e.KeyChar
                 ' With KeyPreview on, the form sees Enter before the focused text box, so an Enter
                 ' from the scanner in txtLeitura validates the reading here.
-                Case ChrW(13)
+                Case Convert.ToChar(Keys.Enter)
                     Call CAR_REC_ValidaLeitura(Me)
             End Select
             Cursor.Current = Cursors.Default
@@ -175,16 +175,16 @@ Public Class frmCargaRecolher
     End Sub
 
     Private Sub GrelhaProdutos_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles GrelhaProdutos.Click
-        Dim CDProdutos As System.Data.DataTable = New System.Data.DataTable
+        Dim dtProdutos As System.Data.DataTable = New System.Data.DataTable
 
         Cursor.Current = Cursors.WaitCursor
 
         If Not GrelhaProdutos.DataSource Is Nothing Then
-            CDProdutos = CType(GrelhaProdutos.DataSource, System.Data.DataTable)
+            dtProdutos = CType(GrelhaProdutos.DataSource, System.Data.DataTable)
 
             ' Only the first selected row is acted on; any other selected rows are ignored. The
             ' cast above fails if DataSource is set to anything but a DataTable.
-            For intLinha As Integer = 0 To CDProdutos.Rows.Count - 1
+            For intLinha As Integer = 0 To dtProdutos.Rows.Count - 1
                 If GrelhaProdutos.IsSelected(intLinha) = True Then
                     Call CAR_REC_SeleccionadoGrelhaProdutos(Me, intLinha)
                     Exit For

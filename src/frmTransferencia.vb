@@ -76,8 +76,6 @@ Public Class frmTransferencia
             ' dropped.
             MsgBox(Err.Message(), MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, gstrTitulo)
         End Try
-        Select Case e.KeyCode
-        End Select
     End Sub
 
 #End Region
@@ -212,12 +210,8 @@ Public Class frmTransferencia
     Private Sub GrelhaProdutos_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GrelhaProdutos.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' Executar o ENTER
-            Dim DataGrid01 As DataGridCell
-            ' Obter a referência à cell corrente da Datagrid
-            DataGrid01 = GrelhaProdutos.CurrentCell()
-
             ' Enter selects the row of the current cell, whatever column it is in.
-            TRA_SeleccionadoGrelhaProdutos(Me, DataGrid01.RowNumber)
+            TRA_SeleccionadoGrelhaProdutos(Me, GrelhaProdutos.CurrentCell.RowNumber)
         ElseIf e.KeyCode = Keys.Escape Then
             ' Escape returns to tab 0, the Transferência page.
             tabTransferencia.SelectedIndex = 0

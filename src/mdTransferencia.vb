@@ -43,7 +43,7 @@ Module mdTransferencia
     Public Sub TRA_ValidaLeitura(ByVal oTransferencia As frmTransferencia)
 
         Dim blnRetorno As Boolean
-        Dim oResultadoOperacao As New BradaRo.Dortano.Logistica.PDA.UI.wsLogisticaDortano.sttResultadoOperacao
+        Dim oResultadoOperacao As New sttResultadoOperacao
         Dim dsProdutosTransferencia As New DataSet
         Dim dsResumoTransferencia As New DataSet
         Dim strQtdEtiqueta As String = ""
@@ -275,10 +275,9 @@ Module mdTransferencia
                                 oResultadoOperacao = wsServicoLogisticaDortano.ValidaLote(gstrUtilizador, gstrPalavraChave, oTransferencia.txtProduto.Text, oTransferencia.txtLote.Text, oTransferencia.dtmDataProducao, oTransferencia.dtmDataValidade, strValidadeAImprimir)
                                 If oResultadoOperacao.Resultado = ResultadoOperacao.Sucesso Then
 
-                                    ' This literal is the default Date value, which is treated as
-                                    ' "no production date". The field is left blank instead of
-                                    ' showing that date.
-                                    If oTransferencia.dtmDataProducao = #12:00:00 AM# Then
+                                    ' The default Date value means "no production date". The field
+                                    ' is left blank instead of showing that date.
+                                    If oTransferencia.dtmDataProducao = Date.MinValue Then
                                         oTransferencia.txtDataProducao.Text = ""
                                     Else
                                         oTransferencia.txtDataProducao.Text = Format(oTransferencia.dtmDataProducao, "dd-MM-yyyy")
@@ -412,7 +411,7 @@ Module mdTransferencia
                         If oResultadoOperacao.Resultado = ResultadoOperacao.Sucesso Then
                             oTransferencia.txtLote.Text = oTransferencia.txtLeitura.Text
 
-                            If oTransferencia.dtmDataProducao = #12:00:00 AM# Then
+                            If oTransferencia.dtmDataProducao = Date.MinValue Then
                                 oTransferencia.txtDataProducao.Text = ""
                             Else
                                 oTransferencia.txtDataProducao.Text = Format(oTransferencia.dtmDataProducao, "dd-MM-yyyy")
@@ -623,7 +622,7 @@ Module mdTransferencia
     ''' mode and reloads both grids.
     ''' </summary>
     Public Sub TRA_RegistarTransferencia(ByVal oTransferencia As frmTransferencia)
-        Dim oResultadoOperacao As New BradaRo.Dortano.Logistica.PDA.UI.wsLogisticaDortano.sttResultadoOperacao
+        Dim oResultadoOperacao As New sttResultadoOperacao
         Dim strValidadeAImprimir As String
         ' The label values are cleared before the service call, so they are gone even if
         ' registration fails.
@@ -697,7 +696,7 @@ Module mdTransferencia
     ''' <summary>
     ''' Prints the label of the line just registered on the label printer of the settings.
     ''' </summary>
-    Public Function TRA_ImprimeEtiqueta(ByVal oTransferencia As frmTransferencia, ByVal dtmDataProducao As Date, ByVal dtmDataValidade As Date, ByVal dblQtd As Double, ByVal strImpValidade As String, ByVal strImpProducao As String) As BradaRo.Dortano.Logistica.PDA.UI.wsLogisticaDortano.sttResultadoOperacao
+    Public Function TRA_ImprimeEtiqueta(ByVal oTransferencia As frmTransferencia, ByVal dtmDataProducao As Date, ByVal dtmDataValidade As Date, ByVal dblQtd As Double, ByVal strImpValidade As String, ByVal strImpProducao As String) As sttResultadoOperacao
         Return wsServicoLogisticaDortano.ImprimeEtiqueta(gstrUtilizador, gstrPalavraChave, gstrImpressoraEtiquetas, gintNumEmpresa, oTransferencia.txtProduto.Text, oTransferencia.strTipoProduto, oTransferencia.iPesoLiquidoEscorrido, oTransferencia.dblPercentagemAgua, oTransferencia.strUnidStk, oTransferencia.strDescProduto1, oTransferencia.strDescProduto2, oTransferencia.strDescProduto3, oTransferencia.strDescProduto4, oTransferencia.strDescProduto5, dblQtd, oTransferencia.txtLote.Text, dtmDataProducao, dtmDataValidade, Val(oTransferencia.txtVolumes.Text), oTransferencia.txtCaixaM.Text, oTransferencia.strDescCaixaM, False, "", oTransferencia.strCodBarras, oTransferencia.txtTransferencia.Text, Nothing, strImpValidade, strImpProducao, "", "", "")
     End Function
 
@@ -707,7 +706,7 @@ Module mdTransferencia
     ''' </summary>
     Private Sub TRA_ActualizaDadosDaTransferencia(ByVal oTransferencia As frmTransferencia)
 
-        Dim oResultadoOperacao As New BradaRo.Dortano.Logistica.PDA.UI.wsLogisticaDortano.sttResultadoOperacao
+        Dim oResultadoOperacao As New sttResultadoOperacao
         Dim dsProdutosTransferencia As New DataSet
         Dim dsResumoTransferencia As New DataSet
 
@@ -872,7 +871,7 @@ Module mdTransferencia
                 oTransferencia.txtLeitura.Text = oTransferencia.txtCaixaM.Text
             Else
                 If Val(oTransferencia.txtQtd.Text) = 0 Then
-                    Dim oResultadoOperacao As BradaRo.Dortano.Logistica.PDA.UI.wsLogisticaDortano.sttResultadoOperacao
+                    Dim oResultadoOperacao As sttResultadoOperacao
                     Dim dsSeleccao As Data.DataSet = Nothing
                     oResultadoOperacao = wsServicoLogisticaDortano.TRA_ObtemDadosSeleccao(gstrUtilizador, gstrPalavraChave, TRA_ACCAO_CAIXAM, gstr_TRA_SerieTransferencia, oTransferencia.txtProduto.Text, oTransferencia.txtArmOrigem.Text, oTransferencia.txtLocalOrigem.Text, oTransferencia.txtArmDestino.Text, oTransferencia.txtLote.Text, "", False, True, dsSeleccao)
 
@@ -1017,7 +1016,7 @@ Module mdTransferencia
     ''' </summary>
     Public Sub TRA_MostraSeleccao(ByVal oTransferencia As frmTransferencia, ByVal blnValidadeNaoUltrapassada As Boolean, Optional ByVal Fx As Keys = Nothing)
 
-        Dim oResultadoOperacao As New BradaRo.Dortano.Logistica.PDA.UI.wsLogisticaDortano.sttResultadoOperacao
+        Dim oResultadoOperacao As New sttResultadoOperacao
         Dim dsSeleccao As New DataSet
 
         ' Volumes and quantity have no selection list, so nothing happens for them apart from the
@@ -1304,7 +1303,7 @@ Module mdTransferencia
 
         Dim dblQtd As Double
         Dim dtSeleccao As DataTable = Nothing
-        Dim oResultadoOperacao As New BradaRo.Dortano.Logistica.PDA.UI.wsLogisticaDortano.sttResultadoOperacao
+        Dim oResultadoOperacao As New sttResultadoOperacao
 
         dtSeleccao = CType(oTransferencia.GrelhaProdutos.DataSource, DataTable)
         If iPos >= 0 And dtSeleccao.Rows.Count > 0 Then
@@ -1339,7 +1338,7 @@ Module mdTransferencia
         End If
     End Sub
 
-    Private Function TRA_ValidaArmLocal(ByVal oTransferencia As frmTransferencia) As BradaRo.Dortano.Logistica.PDA.UI.wsLogisticaDortano.sttResultadoOperacao
+    Private Function TRA_ValidaArmLocal(ByVal oTransferencia As frmTransferencia) As sttResultadoOperacao
 
         TRA_ValidaArmLocal = New wsLogisticaDortano.sttResultadoOperacao
         ' Starts as success, so the check below only turns it into Cancelado.

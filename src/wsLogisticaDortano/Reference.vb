@@ -19,7 +19,7 @@ Namespace wsLogisticaDortano
         ''' asyncResult must come from that call. The four ByRef arguments receive the service's
         ''' output values, so whatever the caller passed in is overwritten.
         ''' </summary>
-        Public Overloads Function EndProcessarCodBarrasRececaoMAC(ByVal asyncResult As System.IAsyncResult, ByRef Fornecedor As String, ByRef DocFornecedor As String, ByRef Produto As String, ByRef Qtd As Double) As sttResultadoOperacao
+        Public Function EndProcessarCodBarrasRececaoMAC(ByVal asyncResult As System.IAsyncResult, ByRef Fornecedor As String, ByRef DocFornecedor As String, ByRef Produto As String, ByRef Qtd As Double) As sttResultadoOperacao
             ' Any fault raised during the call is thrown here rather than at Begin time, so error
             ' handling has to wrap the End call, not only the Begin call.
             Dim results() As Object = Me.EndInvoke(asyncResult)
